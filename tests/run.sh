@@ -1,0 +1,13 @@
+#!/usr/bin/env bash
+# Builds the program and its tests, then runs the tests under a display, in the console runner
+# copied beside them (the program reads its data from beside the running executable).
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build BusinessCardVersion3.Tests.vbproj -nologo -v q
+out=bin/Debug/net48
+log=$(mktemp)
+status=0
+MONO_IOMAP=all xvfb-run -a mono $out/xunit.console.exe $out/BusinessCardVersion3.Tests.dll -noappdomain -parallel none | tee "$log" || status=$?
+awk '/Total: [0-9]+, Errors/ { gsub(",", ""); t=$3; e=$5; f=$7; s=$9; printf "%d passed, %d failed, %d skipped\n", t-e-f-s, e+f, s }' "$log"
+rm -f "$log"
+exit $status
