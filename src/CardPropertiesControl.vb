@@ -144,7 +144,7 @@ Public Class CardPropertiesControl
     Private Sub cmdClearCardBackground_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClearCardBackground.Click
         ' The placeholder picture is only for the preview. The card property below is set to
         ' Nothing.
-        pbxCardBackground.Image = Image.FromFile(Application.StartupPath & "\NotSelected.Png")
+        pbxCardBackground.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "NotSelected.Png"))
         myCardProperties.BackgroundImage = Nothing
         RaiseEvent CardPropertyChanged(sender, New CardPropertyChangedEventArgs(myCardProperties))
     End Sub
