@@ -16,7 +16,7 @@ Namespace Infragistics.Win.UltraWinExplorerBar
 
         Public Property Appearance As Appearance
             Get
-                If _appearance Is Nothing Then Appearance = New Appearance
+                If _appearance Is Nothing Then Me.Appearance = New Appearance
                 Return _appearance
             End Get
             Set(ByVal value As Appearance)
@@ -83,8 +83,8 @@ Namespace Infragistics.Win.UltraWinExplorerBar
             Dim item As New UltraExplorerBarItem(_group, key, text)
             _list.Add(item)
             item.ListItem.Group = _group.ListGroup
-            _group.Bar.Items.Add(item.ListItem)
             _group.Bar.ShowImage(item)
+            _group.Bar.Items.Add(item.ListItem)
             Return item
         End Function
 
@@ -250,10 +250,7 @@ Namespace Infragistics.Win.UltraWinExplorerBar
         ''' <summary>Shows the item's image: an Image, or an index into ImageListLarge.</summary>
         Friend Sub ShowImage(ByVal item As UltraExplorerBarItem)
             Dim img As Image = item.Settings.AppearancesLarge.Appearance.ResolveImage(ImageListLarge)
-            If img Is Nothing Then
-                item.ListItem.ImageIndex = -1
-                Return
-            End If
+            If img Is Nothing Then Return
             _shown.Images.Add(img)
             item.ListItem.ImageIndex = _shown.Images.Count - 1
         End Sub
