@@ -43,6 +43,7 @@ Namespace Infragistics.Win.Printing
 
         Public Sub New()
             Settings = New PreviewSettings(Me)
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

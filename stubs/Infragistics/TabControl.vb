@@ -173,6 +173,7 @@ Namespace Infragistics.Win.UltraWinTabControl
 
         ''' <summary>Shows the pages of the visible tabs in tab order; the shared page is never a tab.</summary>
         Friend Sub ShowPages()
+            Dim keep As UltraTab = _lastSelected
             _quiet = True
             Try
                 Dim pos As Integer = 0
@@ -194,6 +195,8 @@ Namespace Infragistics.Win.UltraWinTabControl
                 For i As Integer = TabPages.Count - 1 To 0 Step -1
                     If TypeOf TabPages(i) Is UltraTabSharedControlsPage Then TabPages.RemoveAt(i)
                 Next
+                ' Showing or hiding another tab leaves the selected one selected.
+                If keep IsNot Nothing AndAlso keep.Visible AndAlso TabPages.Contains(keep.TabPage) Then MyBase.SelectedTab = keep.TabPage
             Finally
                 _quiet = False
             End Try

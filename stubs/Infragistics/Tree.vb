@@ -1,6 +1,6 @@
 ' Stand-in for Infragistics.Win.UltraWinTree: the tree control on the plain TreeView. Bound to a
 ' DataSet it shows one root node for each table and one child for each row; a row node shows its
-' editable column (Value), and an edit of that text is written back to the row.
+' last column (Value), and an edit of that text is written back to the row.
 Imports System.ComponentModel
 
 Namespace Infragistics.Win.UltraWinTree
@@ -292,18 +292,6 @@ Namespace Infragistics.Win.UltraWinTree
             Me.DataSource = dataSource
         End Sub
 
-        ''' <summary>The column a row node shows and edits: the first one left editable.</summary>
-        Private Function EditColumn(ByVal table As DataTable) As DataColumn
-            For Each cs As UltraTreeColumnSet In ColumnSettings.ColumnSets
-                If cs.Key = table.TableName Then
-                    For Each c As UltraTreeNodeColumn In cs.Columns
-                        If c.AllowCellEdit <> AllowCellEdit.Disabled AndAlso c.AllowCellEdit <> AllowCellEdit.ReadOnly Then Return table.Columns(c.Key)
-                    Next
-                End If
-            Next
-            Return table.Columns(table.Columns.Count - 1)
-        End Function
-
         ''' <summary>One root node for each table and one child node for each row.</summary>
         Private Sub Bind()
             MyBase.Nodes.Clear()
@@ -322,7 +310,8 @@ Namespace Infragistics.Win.UltraWinTree
                     ColumnSettings.ColumnSets.Add(cs)
                 End If
                 Dim root As UltraTreeNode = Nodes.Add(table.TableName, table.TableName)
-                Dim col As DataColumn = EditColumn(table)
+                ' A row node shows its last column (the value) and has the first (the detail) as its tip.
+                Dim col As DataColumn = table.Columns(table.Columns.Count - 1)
                 For Each row As DataRow In table.Rows
                     Dim n As New UltraTreeNode("", CStr(If(IsDBNull(row(col)), "", row(col))))
                     n.Row = row
