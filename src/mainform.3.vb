@@ -111,7 +111,7 @@ Partial Public Class MainForm
         ' The quickstart is shown only while the setting is "yes". It is saved as "no" right
         ' after, so it opens once per settings file.
         If desiredAction = "yes" Then
-            Help.ShowHelp(Me, Application.StartupPath & "\ABCC.chm", "Quickstart_Guide.htm")
+            Help.ShowHelp(Me, "file:" & Application.StartupPath & "\ABCC.chm#xchm:/Quickstart_Guide.htm")
             GlobalDefinitions.TheXmlSettings.SaveSetting("BRITEREX Business Card Creator", "Application Settings", "showquickstart", "no")
         End If
 
