@@ -5,5 +5,6 @@ cd "$(dirname "$0")/.."
 bash scripts/setup.sh
 dotnet build src/BusinessCardVersion3.vbproj -nologo -v q
 export MONO_IOMAP=all
+export MONO_HELP_VIEWER="${MONO_HELP_VIEWER:-xchm}"
 exe=src/bin/Debug/net48/BusinessCardVersion3.exe
 if [ -n "${DISPLAY:-}" ]; then mono "$exe"; else xvfb-run -a mono "$exe"; fi
