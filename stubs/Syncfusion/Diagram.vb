@@ -305,6 +305,7 @@ Namespace Syncfusion.Windows.Forms.Diagram
                 _current = Nothing
             End Try
             If entry.Count > 0 Then Push(entry)
+            _diagram.PruneSelection()
             _diagram.Invalidate()
         End Sub
 
@@ -386,6 +387,7 @@ Namespace Syncfusion.Windows.Forms.Diagram
                 Replaying = False
             End Try
             target.Add(entry)
+            _diagram.PruneSelection()
             _diagram.Invalidate()
         End Sub
 
@@ -665,6 +667,15 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                 _selectionDirty = False
                 OnSelectionListChanged()
             End If
+        End Sub
+
+        ''' <summary>Drops from the selection the nodes no longer on the page.</summary>
+        Friend Sub PruneSelection()
+            Dim keep As New ArrayList
+            For Each n As INode In _selection
+                If _model.Nodes.Contains(n) Then keep.Add(n)
+            Next
+            If keep.Count <> _selection.Count Then SelectOnly(keep)
         End Sub
 
         ''' <summary>The selected nodes that are on the page, in selection order.</summary>

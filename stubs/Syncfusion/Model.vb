@@ -55,6 +55,7 @@ Namespace Syncfusion.Windows.Forms.Diagram
             Set(ByVal value As Single)
                 If value = _width Then Return
                 _width = value
+                _modified = True
                 PageChanged()
             End Set
         End Property
@@ -66,6 +67,7 @@ Namespace Syncfusion.Windows.Forms.Diagram
             Set(ByVal value As Single)
                 If value = _height Then Return
                 _height = value
+                _modified = True
                 PageChanged()
             End Set
         End Property
@@ -120,7 +122,7 @@ Namespace Syncfusion.Windows.Forms.Diagram
             End Get
         End Property
 
-        ''' <summary>Removes every node; the history of the diagram showing it starts afresh.</summary>
+        ''' <summary>Removes every node, leaving a fresh unmodified model; the history of the diagram showing it starts afresh.</summary>
         Public Sub Clear()
             If Owner IsNot Nothing Then
                 Owner.SelectionList.Clear()
@@ -132,7 +134,7 @@ Namespace Syncfusion.Windows.Forms.Diagram
             Finally
                 If Owner IsNot Nothing Then Owner.Controller.Replaying = False
             End Try
-            _modified = True
+            _modified = False
             PageChanged()
         End Sub
 
@@ -179,7 +181,6 @@ Namespace Syncfusion.Windows.Forms.Diagram
             _modified = True
             If Owner Is Nothing Then Return
             Owner.Controller.Record(New CollectionChange(collection, index, node, inserted))
-            If Not inserted Then Owner.SelectionList.Remove(node)
             PageChanged()
         End Sub
 
