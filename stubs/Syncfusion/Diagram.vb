@@ -121,7 +121,6 @@ Namespace Syncfusion.Windows.Forms.Diagram
     ''' corner at the current zoom: DeviceToView of a mouse point divided by the zoom is a model point.
     ''' </summary>
     Public Class DiagramView
-        Friend Const Margin As Integer = 16
         Friend Const RulerSize As Integer = 20
         Private ReadOnly _diagram As Controls.Diagram
         Private _magnification As New Size(100, 100)
@@ -207,6 +206,13 @@ Namespace Syncfusion.Windows.Forms.Diagram
         Friend ReadOnly Property PageOffset() As PointF
             Get
                 Return New PointF(If(_vRuler.Visible, RulerSize, 0) + Margin, If(_hRuler.Visible, RulerSize, 0) + Margin)
+            End Get
+        End Property
+
+        ''' <summary>Room round the page when the diagram scrolls; none in a fixed preview.</summary>
+        Friend ReadOnly Property Margin() As Integer
+            Get
+                Return If(_diagram.HScroll OrElse _diagram.VScroll, 12, 0)
             End Get
         End Property
 
@@ -455,6 +461,8 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
         Private ReadOnly _selection As NodeCollection
         Private ReadOnly _hBar As New HScrollBar
         Private ReadOnly _vBar As New VScrollBar
+        Private _hScroll As Boolean = True
+        Private _vScroll As Boolean = True
         Private _borderStyle As BorderStyle = BorderStyle.None
         Private _layoutManager As Object
         Private _smartSizeBox As Boolean
@@ -535,21 +543,23 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
 
         Public Shadows Property HScroll() As Boolean
             Get
-                Return _hBar.Visible
+                Return _hScroll
             End Get
             Set(ByVal value As Boolean)
+                _hScroll = value
                 _hBar.Visible = value
-                UpdateScrollBars()
+                OnViewChanged()
             End Set
         End Property
 
         Public Shadows Property VScroll() As Boolean
             Get
-                Return _vBar.Visible
+                Return _vScroll
             End Get
             Set(ByVal value As Boolean)
+                _vScroll = value
                 _vBar.Visible = value
-                UpdateScrollBars()
+                OnViewChanged()
             End Set
         End Property
 
@@ -706,10 +716,10 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             _updatingBars = True
             Try
                 Dim off As PointF = _view.PageOffset
-                Dim clientW As Integer = ClientSize.Width - If(_vBar.Visible, _vBar.Width, 0)
-                Dim clientH As Integer = ClientSize.Height - If(_hBar.Visible, _hBar.Height, 0)
-                SetBar(_hBar, CInt(off.X + _model.Width * _view.ScaleX + DiagramView.Margin), clientW, _view.Origin.X * _view.ScaleX)
-                SetBar(_vBar, CInt(off.Y + _model.Height * _view.ScaleY + DiagramView.Margin), clientH, _view.Origin.Y * _view.ScaleY)
+                Dim clientW As Integer = ClientSize.Width - If(_vScroll, _vBar.Width, 0)
+                Dim clientH As Integer = ClientSize.Height - If(_hScroll, _hBar.Height, 0)
+                SetBar(_hBar, CInt(off.X + _model.Width * _view.ScaleX + _view.Margin), clientW, _view.Origin.X * _view.ScaleX)
+                SetBar(_vBar, CInt(off.Y + _model.Height * _view.ScaleY + _view.Margin), clientH, _view.Origin.Y * _view.ScaleY)
                 Dim o As New PointF(_hBar.Value / _view.ScaleX, _vBar.Value / _view.ScaleY)
                 If o <> _view.Origin Then _view.SetOriginQuietly(o)
             Finally
@@ -750,8 +760,8 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             Using shadow As New SolidBrush(Color.FromArgb(90, Color.Black))
                 g.FillRectangle(shadow, 3 / sx, 3 / sy, page.Width, page.Height)
             End Using
+            g.FillRectangle(Brushes.White, page)
             _model.BackgroundStyle.Paint(g, page)
-            If Not _model.BackgroundStyle.Type = BackgroundStyleType.Texture AndAlso _model.BackgroundStyle.Color.A < 255 Then g.FillRectangle(Brushes.White, page)
             If _view.Grid.Visible Then PaintGrid(g, page, sx)
             _model.Draw(g, False)
             g.DrawRectangle(New Pen(Color.Gray, 0), 0, 0, page.Width, page.Height)
@@ -765,8 +775,8 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                     g.DrawRectangle(p, r.X, r.Y, r.Width, r.Height)
                 End Using
             End If
-            Dim bottom As Integer = ClientSize.Height - If(_hBar.Visible, _hBar.Height, 0)
-            Dim right As Integer = ClientSize.Width - If(_vBar.Visible, _vBar.Width, 0)
+            Dim bottom As Integer = ClientSize.Height - If(_hScroll, _hBar.Height, 0)
+            Dim right As Integer = ClientSize.Width - If(_vScroll, _vBar.Width, 0)
             Dim millimetres As Boolean = _view.RulerUnits = MeasurementsUnit.Millimeter
             If _view.HorizontalRuler.Visible Then
                 Syncfusion.Diagram.RulerPainter.Paint(g, New System.Drawing.Rectangle(0, 0, right, DiagramView.RulerSize), True, _view.ModelToDevice(PointF.Empty).X, sx, millimetres)
@@ -1020,6 +1030,7 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                     If moved Then SelectOnly(hits)
                     Invalidate()
                 Case DragKind.Move
+                    If Not moved AndAlso _selection.Count > 1 Then SelectOnly(New Node() {_dragNode})
                     Dim d As PointF = MoveDelta()
                     If moved AndAlso (d.X <> 0 OrElse d.Y <> 0) Then
                         OffsetSelection(d.X, d.Y)
@@ -1050,6 +1061,12 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                 Dim t As TextNode = TryCast(NodeAt(_view.DeviceToModel(New PointF(e.X, e.Y))), TextNode)
                 If t IsNot Nothing Then BeginTextEdit(t, t.Bounds)
             End If
+        End Sub
+
+        Protected Overrides Sub OnMouseWheel(ByVal e As MouseEventArgs)
+            MyBase.OnMouseWheel(e)
+            Dim v As Integer = _vBar.Value - Math.Sign(e.Delta) * _vBar.SmallChange * 3
+            _vBar.Value = Math.Max(0, Math.Min(Math.Max(0, _vBar.Maximum - _vBar.LargeChange + 1), v))
         End Sub
 
         Protected Overrides Function IsInputKey(ByVal keyData As Keys) As Boolean
