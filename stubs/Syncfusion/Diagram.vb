@@ -730,9 +730,9 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
         Private Shared Sub SetBar(ByVal bar As ScrollBar, ByVal content As Integer, ByVal client As Integer, ByVal position As Single)
             Dim large As Integer = Math.Max(2, client)
             bar.Minimum = 0
+            bar.Maximum = Math.Max(content - 1, large - 1)
             bar.LargeChange = large
             bar.SmallChange = 16
-            bar.Maximum = Math.Max(content - 1, large - 1)
             Dim maxValue As Integer = Math.Max(0, bar.Maximum - large + 1)
             bar.Value = Math.Max(0, Math.Min(maxValue, CInt(position)))
         End Sub
@@ -898,8 +898,8 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             End Select
             _points.Clear()
             _drag = DragKind.None
+            ' The selection is left alone: a SelectionChanged here would replace the drawing tip.
             If _tool IsNot _selectTool Then
-                _selection.Clear()
                 Cursor = Cursors.Cross
             Else
                 Cursor = Cursors.Default
@@ -907,14 +907,15 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             Invalidate()
         End Sub
 
-        Private Sub EndTool()
+        ''' <summary>Back to selecting; ToolDeactivate is raised only when the tool made a node (now selected).</summary>
+        Private Sub EndTool(ByVal madeNode As Boolean)
             Dim finished As Tool = _tool
             _tool = _selectTool
             _points.Clear()
             _drag = DragKind.None
             Cursor = Cursors.Default
             Invalidate()
-            _controller.RaiseToolDeactivate(finished)
+            If madeNode Then _controller.RaiseToolDeactivate(finished)
         End Sub
 
         Private Function Snapped(ByVal p As PointF) As PointF
@@ -1080,7 +1081,7 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
         Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
             If keyData = Keys.Escape AndAlso _tool IsNot _selectTool AndAlso _editor Is Nothing Then
                 _points.Clear()
-                EndTool()
+                EndTool(False)
                 Return True
             End If
             Return MyBase.ProcessCmdKey(msg, keyData)
@@ -1137,7 +1138,7 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                     Return
             End Select
             InsertAndSelect(New Node() {node})
-            EndTool()
+            EndTool(True)
         End Sub
 
         Private Sub FinishPoints(ByVal st As ShapeTool)
@@ -1156,7 +1157,7 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                     If pts.Length >= 3 Then node = New Polygon(pts)
             End Select
             If node IsNot Nothing Then InsertAndSelect(New Node() {node})
-            EndTool()
+            EndTool(node IsNot Nothing)
         End Sub
 
         Private Function Near(ByVal a As PointF, ByVal b As PointF) As Boolean
@@ -1235,13 +1236,14 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                 Return
             End If
             If TypeOf _tool Is TextTool Then
-                If text.Trim().Length > 0 Then
+                Dim made As Boolean = text.Trim().Length > 0
+                If made Then
                     Dim node As New TextNode
                     node.Bounds = _editRect
                     node.Text = text
                     InsertAndSelect(New Node() {node})
                 End If
-                EndTool()
+                EndTool(made)
             End If
         End Sub
 
