@@ -764,7 +764,9 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             _model.BackgroundStyle.Paint(g, page)
             If _view.Grid.Visible Then PaintGrid(g, page, sx)
             _model.Draw(g, False)
-            g.DrawRectangle(New Pen(Color.Gray, 0), 0, 0, page.Width, page.Height)
+            Using border As New Pen(Color.Gray, 0)
+                g.DrawRectangle(border, 0, 0, page.Width, page.Height)
+            End Using
             PaintToolPreview(g)
             g.Restore(state)
             g.SmoothingMode = SmoothingMode.None
