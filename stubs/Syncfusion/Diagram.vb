@@ -1072,6 +1072,14 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             _vBar.Value = Math.Max(0, Math.Min(Math.Max(0, _vBar.Maximum - _vBar.LargeChange + 1), v))
         End Sub
 
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If e.KeyCode = Keys.Delete AndAlso Not e.Handled AndAlso _editor Is Nothing Then
+                Delete()
+                e.Handled = True
+            End If
+        End Sub
+
         Protected Overrides Function IsInputKey(ByVal keyData As Keys) As Boolean
             Select Case keyData And Keys.KeyCode
                 Case Keys.Left, Keys.Right, Keys.Up, Keys.Down

@@ -886,13 +886,6 @@ Namespace Syncfusion.Windows.Forms.Diagram
             End Get
         End Property
 
-        ''' <summary>A copy of the first symbol with this name, or Nothing.</summary>
-        Public Function GetSymbol(ByVal symbolName As String) As Symbol
-            For Each n As INode In _nodes
-                If TypeOf n Is Symbol AndAlso n.Name = symbolName Then Return DirectCast(DirectCast(n, Symbol).Clone(), Symbol)
-            Next
-            Return Nothing
-        End Function
     End Class
 
 End Namespace

@@ -115,7 +115,7 @@ Namespace Syncfusion.Windows.Forms.Diagram
         End Sub
 
         ''' <summary>Tools placed point by point, ended by a double-click.</summary>
-        Public ReadOnly Property ByPoints() As Boolean
+        Friend ReadOnly Property ByPoints() As Boolean
             Get
                 Return Name = "PolyLineTool" OrElse Name = "PolygonTool" OrElse Name = "CurveTool"
             End Get
