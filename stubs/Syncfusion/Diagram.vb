@@ -1269,6 +1269,8 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
         End Sub
 
         Private Sub OffsetSelection(ByVal dx As Single, ByVal dy As Single)
+            ' Arrow keys typed into the in-place text box move its caret, not the nodes.
+            If _editor IsNot Nothing Then Return
             RunOnSelection(1, Sub(nodes)
                                   For Each n As Node In nodes
                                       n.Location = New PointF(n.Location.X + dx, n.Location.Y + dy)
@@ -1448,6 +1450,7 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
         End Sub
 
         Public Sub Delete()
+            If _editor IsNot Nothing Then Return
             RunOnSelection(1, Sub(nodes)
                                   For Each n As INode In nodes
                                       _model.Nodes.Remove(n)
