@@ -484,7 +484,7 @@ Public Class BusinessCardDesigner
 #End Region
 
 	Public Function CardOutlineBitmap() As Bitmap
-		Dim cardbitmap As New Bitmap(Me.businessCardDiagram.Model.Width, Me.businessCardDiagram.Model.Height)
+		Dim cardbitmap As New Bitmap(CInt(Me.businessCardDiagram.Model.Width), CInt(Me.businessCardDiagram.Model.Height))
 		Dim graphicsObj As Graphics = Graphics.FromImage(cardbitmap)
 		graphicsObj.FillRectangle(System.Drawing.Brushes.White, 0, 0, cardbitmap.Width, cardbitmap.Height)
 		graphicsObj.DrawRectangle(System.Drawing.Pens.Black, 0, 0, cardbitmap.Width - 1, cardbitmap.Height - 1)
@@ -492,6 +492,75 @@ Public Class BusinessCardDesigner
 
 		Return cardbitmap
 	End Function
+
+	' *** The evaluation version marks every card it prints or saves as a graphic with this text
+	Private Const EVALUATION_WATERMARK As String = "EVALUATION VERSION"
+
+	''' <summary>
+	''' The card drawn at the given dpi: its size in pixels is the layout's card size times the
+	''' resolution, and the bitmap carries that resolution so that it prints at the card's real size.
+	''' The preview (96 dpi) also shows the card's edge, so the cards can be told apart on the sheet.
+	''' </summary>
+	Public Function CardAsBitmap(ByVal resolution As Single, ByVal preview As Boolean) As Bitmap
+		If resolution <= 0 Then
+			resolution = GlobalDefinitions.PRINT_DPI
+		End If
+
+		Dim cardWidthInInches As Single = Me.CurrentPageLayout.CardWidth
+		Dim cardHeightInInches As Single = Me.CurrentPageLayout.CardHeight
+		If Me.CurrentPageLayout.MeasurementUnit = PageLayout.MeasurementUnitValue.Millimeter Then
+			cardWidthInInches = cardWidthInInches / 25.4F
+			cardHeightInInches = cardHeightInInches / 25.4F
+		End If
+
+		Dim cardbitmap As New Bitmap(CInt(Math.Round(cardWidthInInches * resolution)), CInt(Math.Round(cardHeightInInches * resolution)))
+		cardbitmap.SetResolution(resolution, resolution)
+
+		Dim graphicsObj As Graphics = Graphics.FromImage(cardbitmap)
+		graphicsObj.FillRectangle(System.Drawing.Brushes.White, 0, 0, cardbitmap.Width, cardbitmap.Height)
+
+		' *** The model is measured in screen pixels (96 dpi)
+		graphicsObj.ScaleTransform(resolution / GlobalDefinitions.SCREEN_DPI, resolution / GlobalDefinitions.SCREEN_DPI)
+		Me.businessCardDiagram.Model.Draw(graphicsObj)
+		graphicsObj.ResetTransform()
+
+		If preview Then
+			graphicsObj.DrawRectangle(System.Drawing.Pens.DarkGray, 0, 0, cardbitmap.Width - 1, cardbitmap.Height - 1)
+		End If
+
+		Me.DrawWatermark(graphicsObj, cardbitmap.Width, cardbitmap.Height)
+		graphicsObj.Dispose()
+
+		Return cardbitmap
+	End Function
+
+	Private Sub DrawWatermark(ByVal graphicsObj As Graphics, ByVal width As Integer, ByVal height As Integer)
+		' *** The text runs along the card's diagonal and fills most of it
+		Dim diagonal As Single = CSng(Math.Sqrt(width * width + height * height))
+		Dim angle As Single = CSng(Math.Atan2(height, width) * 180.0 / Math.PI)
+
+		Dim watermarkFont As New Font("Arial", 100.0F, System.Drawing.FontStyle.Bold, GraphicsUnit.Pixel)
+		Dim textSize As SizeF = graphicsObj.MeasureString(EVALUATION_WATERMARK, watermarkFont)
+		Dim fontSize As Single = Math.Min(100.0F * diagonal * 0.8F / textSize.Width, height / 3.0F)
+		watermarkFont.Dispose()
+		watermarkFont = New Font("Arial", Math.Max(fontSize, 1.0F), System.Drawing.FontStyle.Bold, GraphicsUnit.Pixel)
+
+		Dim centered As New StringFormat
+		centered.Alignment = StringAlignment.Center
+		centered.LineAlignment = StringAlignment.Center
+
+		Dim watermarkBrush As New SolidBrush(Color.FromArgb(96, Color.Gray))
+
+		graphicsObj.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
+		graphicsObj.TranslateTransform(width / 2.0F, height / 2.0F)
+		graphicsObj.RotateTransform(-angle)
+		graphicsObj.DrawString(EVALUATION_WATERMARK, watermarkFont, watermarkBrush, 0, 0, centered)
+		graphicsObj.ResetTransform()
+
+		watermarkBrush.Dispose()
+		centered.Dispose()
+		watermarkFont.Dispose()
+	End Sub
 
 	Public Function Crop(ByVal inputImage As Bitmap, ByVal Height As Integer, ByVal Width As Integer) As Bitmap
 		Try

@@ -233,7 +233,7 @@ Public Class PersonalInformationControl
 
 
         ' An empty default means no profile has been saved yet, and nothing is loaded.
-        Dim lastProfile As String = GlobalDefinitions.TheXmlSettings.GetSetting("BRITEREX Business Card Creator", "Application Settings", "lastprofile", "")
+        Dim lastProfile As String = CStr(GlobalDefinitions.TheXmlSettings.GetSetting("BRITEREX Business Card Creator", "Application Settings", "lastprofile", ""))
 
         If lastProfile <> "" Then
 
