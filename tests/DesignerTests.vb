@@ -1,0 +1,224 @@
+Imports System.Drawing
+Imports System.Windows.Forms
+Imports BusinessCardVersion3
+Imports Syncfusion.Windows.Forms.Diagram
+Imports Infragistics.Win.UltraWinTabControl
+
+Public Class DesignerTests
+
+    ''' <summary>A shown designer on Avery 8371 (3.5 x 2 in) with a new blank card.</summary>
+    Private Shared Function NewDesigner(ByVal form As Form) As BusinessCardDesigner
+        Dim designer As New BusinessCardDesigner()
+        form.Controls.Add(designer)
+        form.Show()
+        designer.CurrentPageLayout = designer.PredefinedPageLayouts.GetPageLayoutByManufacturerNameAndSKU("Avery", "8371")
+        designer.CreateNewBusinessCard()
+        Return designer
+    End Function
+
+    Private Shared Function DiagramOf(ByVal designer As BusinessCardDesigner) As BusinessCardDiagramClass
+        Return DirectCast(designer.Controls.Find("businessCardDiagram", True)(0), BusinessCardDiagramClass)
+    End Function
+
+    Private Shared Function AddRectangle(ByVal designer As BusinessCardDesigner, ByVal x As Single, ByVal y As Single, ByVal w As Single, ByVal h As Single) As Syncfusion.Windows.Forms.Diagram.Rectangle
+        Dim r As New Syncfusion.Windows.Forms.Diagram.Rectangle(x, y, w, h)
+        Dim cmd As New InsertNodesCmd()
+        cmd.Nodes.Add(r)
+        DiagramOf(designer).Controller.ExecuteCommand(cmd)
+        Return r
+    End Function
+
+    Private Shared Sub SelectOnly(ByVal designer As BusinessCardDesigner, ByVal ParamArray nodes() As INode)
+        Dim selection As NodeCollection = DiagramOf(designer).SelectionList
+        selection.Clear()
+        For Each n As INode In nodes
+            selection.Add(n)
+        Next
+    End Sub
+
+    Private Shared Function NonWhitePixels(ByVal bmp As Bitmap) As Integer
+        Dim count As Integer = 0
+        For x As Integer = 0 To bmp.Width - 1 Step 2
+            For y As Integer = 0 To bmp.Height - 1 Step 2
+                If bmp.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Then count += 1
+            Next
+        Next
+        Return count
+    End Function
+
+    <Fact>
+    Public Sub ASavedCardReopensWithItsNodesStylesLayoutAndBackground()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "designer-test.abc")
+        Using form As New Form()
+            Dim designer As BusinessCardDesigner = NewDesigner(form)
+            designer.CurrentPageLayout = designer.PredefinedPageLayouts.GetPageLayoutByManufacturerNameAndSKU("Sigel", "DP839")
+            designer.CreateNewBusinessCard()
+            Dim rect As Syncfusion.Windows.Forms.Diagram.Rectangle = AddRectangle(designer, 10, 20, 60, 30)
+            rect.FillStyle.Color = Color.Red
+            rect.LineStyle.LineWidth = 3
+            designer.InsertTextNodeAtCenter(New Infragistics.Win.UltraWinTree.UltraTreeNode("", "Jane Doe"))
+            Using background As New Bitmap(40, 20)
+                Graphics.FromImage(background).Clear(Color.Blue)
+                designer.SetBackgroundImage(background)
+            End Using
+            Assert.True(designer.IsCardModified())
+            designer.SaveBusinessCardToFile(file)
+            Assert.False(designer.IsCardModified())
+
+            ' Another card on another layout, then the saved one again.
+            designer.CurrentPageLayout = designer.PredefinedPageLayouts.GetPageLayoutByManufacturerNameAndSKU("Avery", "8371")
+            designer.CreateNewBusinessCard()
+            Assert.Null(designer.BusinessCardBackground())
+            designer.OpenBusinessCardFromFile(file)
+
+            Assert.Equal("DP839", designer.CurrentPageLayout.ProductSKU)
+            Assert.Equal(PageLayout.MeasurementUnitValue.Millimeter, designer.CurrentPageLayout.MeasurementUnit)
+            Dim nodes As NodeCollection = DiagramOf(designer).Model.Nodes
+            Assert.Equal(2, nodes.Count)
+            Dim savedRect As Syncfusion.Windows.Forms.Diagram.Rectangle = DirectCast(nodes(0), Syncfusion.Windows.Forms.Diagram.Rectangle)
+            Assert.Equal(Color.Red.ToArgb(), savedRect.FillStyle.Color.ToArgb())
+            Assert.Equal(3.0F, savedRect.LineStyle.LineWidth)
+            Assert.Equal(New PointF(10, 20), savedRect.Location)
+            Dim savedText As TextNode = DirectCast(nodes(1), TextNode)
+            Assert.Equal("Jane Doe", savedText.Text)
+            Assert.Equal("Arial", savedText.FontStyle.Family)
+            Dim reopened As Bitmap = DirectCast(designer.BusinessCardBackground(), Bitmap)
+            Assert.Equal(Color.Blue.ToArgb(), reopened.GetPixel(reopened.Width \ 2, reopened.Height \ 2).ToArgb())
+            Assert.False(designer.IsCardModified())
+        End Using
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub TheChosenBackgroundBecomesTheCardsAndClearingRemovesIt()
+        Using form As New Form()
+            Dim designer As BusinessCardDesigner = NewDesigner(form)
+            Using background As New Bitmap(10, 10)
+                Graphics.FromImage(background).Clear(Color.Green)
+                designer.SetBackgroundImage(background)
+            End Using
+            Dim model As Model = DiagramOf(designer).Model
+            Dim chosen As Image = designer.BusinessCardBackground()
+            Assert.Equal(New Size(CInt(model.Width), CInt(model.Height)), chosen.Size)
+            Using card As Bitmap = designer.CardAsBitmap(96, False)
+                Assert.Equal(Color.Green.ToArgb(), card.GetPixel(card.Width \ 4, card.Height \ 4).ToArgb())
+            End Using
+
+            designer.SetBackgroundImage(Nothing)
+            Assert.Null(designer.BusinessCardBackground())
+            Using card As Bitmap = designer.CardAsBitmap(96, False)
+                Assert.Equal(Color.White.ToArgb(), card.GetPixel(3, 3).ToArgb())
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CardAsBitmapHasTheLayoutsSizeAtTheDpiAndCarriesTheWatermark()
+        Using form As New Form()
+            Dim designer As BusinessCardDesigner = NewDesigner(form)
+            Using card As Bitmap = designer.CardAsBitmap(300, False)
+                Assert.Equal(New Size(1050, 600), card.Size)
+                Assert.Equal(300.0F, card.HorizontalResolution)
+                ' An empty white card: whatever is not white is the watermark.
+                Assert.InRange(NonWhitePixels(card), card.Width * card.Height \ 400, card.Width * card.Height \ 8)
+            End Using
+            Using preview As Bitmap = designer.CardAsBitmap(96, True)
+                Assert.Equal(New Size(336, 192), preview.Size)
+                Assert.NotEqual(0, NonWhitePixels(preview))
+            End Using
+
+            designer.CurrentPageLayout = designer.PredefinedPageLayouts.GetPageLayoutByManufacturerNameAndSKU("Sigel", "DP839")
+            Dim layout As PageLayout = designer.CurrentPageLayout
+            Using card As Bitmap = designer.CardAsBitmap(600, False)
+                Assert.Equal(CInt(Math.Round(layout.CardWidth / 25.4F * 600)), card.Width)
+                Assert.Equal(CInt(Math.Round(layout.CardHeight / 25.4F * 600)), card.Height)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub APanelsStyleChangeReachesTheSelectedNodesAndIsUndone()
+        Using form As New Form()
+            Dim designer As BusinessCardDesigner = NewDesigner(form)
+            Dim properties As New PropertiesControl()
+            properties.Left = designer.Right
+            form.Controls.Add(properties)
+            AddHandler designer.SelectionChanged, Sub(s, e) properties.ShowPropertiesOnNodeSelect(e)
+            AddHandler properties.NodePropertyChanged, Sub(s, e) designer.ChangeNodeProperty(e)
+
+            Dim first = AddRectangle(designer, 10, 10, 40, 20)
+            Dim second = AddRectangle(designer, 80, 40, 30, 30)
+            SelectOnly(designer, first, second)
+            Dim thickness As NumericUpDown = DirectCast(properties.Controls.Find("nudOutlineThickness", True)(0), NumericUpDown)
+            thickness.Value = 6
+
+            Assert.Equal(6.0F, first.LineStyle.LineWidth)
+            Assert.Equal(6.0F, second.LineStyle.LineWidth)
+            Assert.True(designer.CanUndo())
+            designer.Undo()
+            Assert.Equal(1.0F, first.LineStyle.LineWidth)
+            Assert.Equal(1.0F, second.LineStyle.LineWidth)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MixedSelectionsHideThePanelTabs()
+        Using form As New Form()
+            Dim designer As BusinessCardDesigner = NewDesigner(form)
+            Dim properties As New PropertiesControl()
+            form.Controls.Add(properties)
+            AddHandler designer.SelectionChanged, Sub(s, e) properties.ShowPropertiesOnNodeSelect(e)
+            Dim tabs As UltraTabControl = DirectCast(properties.Controls.Find("tbProperties", True)(0), UltraTabControl)
+
+            Dim rect = AddRectangle(designer, 10, 10, 40, 20)
+            Dim ellipse As New Syncfusion.Windows.Forms.Diagram.Ellipse(60, 10, 40, 20)
+            Dim cmd As New InsertNodesCmd()
+            cmd.Nodes.Add(ellipse)
+            DiagramOf(designer).Controller.ExecuteCommand(cmd)
+            designer.InsertTextNodeAtCenter(New Infragistics.Win.UltraWinTree.UltraTreeNode("", "Text"))
+            Dim text As INode = DiagramOf(designer).Model.Nodes(2)
+
+            SelectOnly(designer, rect, ellipse)
+            Assert.True(tabs.Visible)
+            Assert.True(tabs.Tabs("Style").Visible)
+            Assert.False(tabs.Tabs("Text").Visible)
+
+            SelectOnly(designer, rect, text)
+            Assert.False(tabs.Visible)
+
+            SelectOnly(designer, text)
+            Assert.True(tabs.Visible)
+            Assert.True(tabs.Tabs("Text").Visible)
+            Assert.False(tabs.Tabs("Style").Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AlignAndSameSizeActOnSeveralNodes()
+        Using form As New Form()
+            Dim designer As BusinessCardDesigner = NewDesigner(form)
+            Dim first = AddRectangle(designer, 10, 10, 40, 20)
+            Dim second = AddRectangle(designer, 80, 50, 30, 30)
+            Dim third = AddRectangle(designer, 150, 90, 20, 10)
+            SelectOnly(designer, first, second, third)
+
+            designer.AlignLefts()
+            Assert.Equal(10.0F, second.Location.X)
+            Assert.Equal(10.0F, third.Location.X)
+            designer.AlignTops()
+            Assert.Equal(10.0F, third.Location.Y)
+            designer.SameSize()
+            Assert.Equal(New SizeF(40, 20), New SizeF(second.Width, second.Height))
+            Assert.Equal(New SizeF(40, 20), New SizeF(third.Width, third.Height))
+
+            designer.Undo()
+            Assert.Equal(New SizeF(20, 10), New SizeF(third.Width, third.Height))
+
+            ' One node alone is left as it is.
+            SelectOnly(designer, third)
+            designer.AlignBottoms()
+            Assert.Equal(10.0F, third.Location.Y)
+        End Using
+    End Sub
+
+End Class
