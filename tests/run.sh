@@ -6,8 +6,10 @@ cd "$(dirname "$0")"
 dotnet build BusinessCardVersion3.Tests.vbproj -nologo -v q
 out=bin/Debug/net48
 log=$(mktemp)
+# The program keeps its settings per user (recent files, last profile): the tests get a folder of their own.
+export XDG_CONFIG_HOME=$(mktemp -d)
 status=0
 MONO_IOMAP=all xvfb-run -a mono $out/xunit.console.exe $out/BusinessCardVersion3.Tests.dll -noappdomain -parallel none | tee "$log" || status=$?
 awk '/Total: [0-9]+, Errors/ { gsub(",", ""); t=$3; e=$5; f=$7; s=$9; printf "%d passed, %d failed, %d skipped\n", t-e-f-s, e+f, s }' "$log"
-rm -f "$log"
+rm -rf "$log" "$XDG_CONFIG_HOME"
 exit $status
