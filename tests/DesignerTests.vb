@@ -21,11 +21,14 @@ Public Class DesignerTests
     End Function
 
     Private Shared Function AddRectangle(ByVal designer As BusinessCardDesigner, ByVal x As Single, ByVal y As Single, ByVal w As Single, ByVal h As Single) As Syncfusion.Windows.Forms.Diagram.Rectangle
-        Dim r As New Syncfusion.Windows.Forms.Diagram.Rectangle(x, y, w, h)
+        Return AddNode(designer, New Syncfusion.Windows.Forms.Diagram.Rectangle(x, y, w, h))
+    End Function
+
+    Private Shared Function AddNode(Of T As INode)(ByVal designer As BusinessCardDesigner, ByVal node As T) As T
         Dim cmd As New InsertNodesCmd()
-        cmd.Nodes.Add(r)
+        cmd.Nodes.Add(node)
         DiagramOf(designer).Controller.ExecuteCommand(cmd)
-        Return r
+        Return node
     End Function
 
     Private Shared Sub SelectOnly(ByVal designer As BusinessCardDesigner, ByVal ParamArray nodes() As INode)
@@ -141,7 +144,6 @@ Public Class DesignerTests
         Using form As New Form()
             Dim designer As BusinessCardDesigner = NewDesigner(form)
             Dim properties As New PropertiesControl()
-            properties.Left = designer.Right
             form.Controls.Add(properties)
             AddHandler designer.SelectionChanged, Sub(s, e) properties.ShowPropertiesOnNodeSelect(e)
             AddHandler properties.NodePropertyChanged, Sub(s, e) designer.ChangeNodeProperty(e)
@@ -171,12 +173,8 @@ Public Class DesignerTests
             Dim tabs As UltraTabControl = DirectCast(properties.Controls.Find("tbProperties", True)(0), UltraTabControl)
 
             Dim rect = AddRectangle(designer, 10, 10, 40, 20)
-            Dim ellipse As New Syncfusion.Windows.Forms.Diagram.Ellipse(60, 10, 40, 20)
-            Dim cmd As New InsertNodesCmd()
-            cmd.Nodes.Add(ellipse)
-            DiagramOf(designer).Controller.ExecuteCommand(cmd)
-            designer.InsertTextNodeAtCenter(New Infragistics.Win.UltraWinTree.UltraTreeNode("", "Text"))
-            Dim text As INode = DiagramOf(designer).Model.Nodes(2)
+            Dim ellipse = AddNode(designer, New Syncfusion.Windows.Forms.Diagram.Ellipse(60, 10, 40, 20))
+            Dim text = AddNode(designer, New TextNode("Text"))
 
             SelectOnly(designer, rect, ellipse)
             Assert.True(tabs.Visible)
