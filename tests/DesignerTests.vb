@@ -107,7 +107,11 @@ Public Class DesignerTests
                 Assert.Equal(Color.Green.ToArgb(), card.GetPixel(card.Width \ 4, card.Height \ 4).ToArgb())
             End Using
 
-            designer.SetBackgroundImage(Nothing)
+            ' The Card panel's Clear button, as the main window passes it on.
+            Dim properties As New PropertiesControl()
+            form.Controls.Add(properties)
+            AddHandler properties.CardPropertyChanged, Sub(s, e) designer.SetBackgroundImage(e.CardProperties.BackgroundImage)
+            DirectCast(properties.Controls.Find("cmdClearCardBackground", True)(0), Button).PerformClick()
             Assert.Null(designer.BusinessCardBackground())
             Using card As Bitmap = designer.CardAsBitmap(96, False)
                 Assert.Equal(Color.White.ToArgb(), card.GetPixel(3, 3).ToArgb())

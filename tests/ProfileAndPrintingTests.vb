@@ -11,6 +11,15 @@ Public Class ProfileAndPrintingTests
         Return DirectCast(parent.Controls.Find(name, True)(0), T)
     End Function
 
+    Private Shared Iterator Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        For Each child As Control In parent.Controls
+            Yield child
+            For Each c As Control In AllControls(child)
+                Yield c
+            Next
+        Next
+    End Function
+
     ''' <summary>A manager with the File menu and its Exit item, as the main window has them.</summary>
     Private Shared Function NewMenuManager(ByVal form As Form) As UltraToolbarsManager
         Dim manager As New UltraToolbarsManager()
@@ -60,37 +69,39 @@ Public Class ProfileAndPrintingTests
     Public Sub ASavedProfileIsReopenedWithItsEditedValue()
         Dim profile As String = Path.Combine(Path.GetTempPath(), "designer-test.abcp")
         File.Delete(profile)
-        Using form As New Form(), info As New PersonalInformationControl()
-            form.Controls.Add(info)
-            form.Show()
-            Dim tree As UltraTree = Find(Of UltraTree)(info, "tvwPersonalInformation")
-            Dim firstName As UltraTreeNode = tree.Nodes(0).Nodes(0)
-            Assert.Equal("First Name", firstName.Text)
-            firstName.BeginEdit()
-            Dim editor As TextBox = tree.Controls.OfType(Of TextBox)().First(Function(t) t.Visible)
-            editor.Text = "Jane"
+        ' The edit and Save Profile run on a thread of their own: the file dialog needs a message loop
+        ' that no earlier test has asked to quit (Application.Exit in the error handler).
+        Dim saver As New Threading.Thread(
+            Sub()
+                Using form As New Form(), info As New PersonalInformationControl()
+                    form.Controls.Add(info)
+                    form.Show()
+                    Dim tree As UltraTree = Find(Of UltraTree)(info, "tvwPersonalInformation")
+                    Dim firstName As UltraTreeNode = tree.Nodes(0).Nodes(0)
+                    firstName.BeginEdit()
+                    Dim editor As TextBox = tree.Controls.OfType(Of TextBox)().First(Function(t) t.Visible)
+                    editor.Text = "Jane"
 
-            ' Save Profile: the file dialog gets the file name and is confirmed.
-            Dim timer As New Timer With {.Interval = 200}
-            AddHandler timer.Tick, Sub()
-                                       Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f IsNot form)
-                                       If dialog Is Nothing Then Return
-                                       timer.Stop()
-                                       Dim all As New List(Of Control)
-                                       Dim walk As Action(Of Control) = Sub(c)
-                                                                           all.Add(c)
-                                                                           For Each child As Control In c.Controls
-                                                                               walk(child)
-                                                                           Next
-                                                                       End Sub
-                                       walk(dialog)
-                                       all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = profile
-                                       all.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "Save").PerformClick()
-                                   End Sub
-            timer.Start()
-            Find(Of Button)(info, "cmdSaveProfile").PerformClick()
-            timer.Dispose()
-        End Using
+                    ' Save Profile: the file dialog gets the file name and is confirmed (again, until it closes).
+                    Dim timer As New Timer With {.Interval = 200}
+                    AddHandler timer.Tick, Sub()
+                                               For Each dialog As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                                   Dim all As Control() = AllControls(dialog).ToArray()
+                                                   Dim save As Button = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save")
+                                                   If dialog Is form OrElse Not dialog.Visible OrElse save Is Nothing Then Continue For
+                                                   all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = profile
+                                                   save.PerformClick()
+                                               Next
+                                           End Sub
+                    timer.Start()
+                    Find(Of Button)(info, "cmdSaveProfile").PerformClick()
+                    timer.Dispose()
+                End Using
+            End Sub)
+        saver.SetApartmentState(Threading.ApartmentState.STA)
+        saver.IsBackground = True
+        saver.Start()
+        Assert.True(saver.Join(30000), "the file dialog was not answered")
         Assert.True(File.Exists(profile))
 
         ' The next start reopens the last profile.
