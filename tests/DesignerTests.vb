@@ -1,4 +1,5 @@
 Imports System.Drawing
+Imports System.Linq
 Imports System.Windows.Forms
 Imports BusinessCardVersion3
 Imports Syncfusion.Windows.Forms.Diagram
@@ -132,6 +133,16 @@ Public Class DesignerTests
             Using preview As Bitmap = designer.CardAsBitmap(96, True)
                 Assert.Equal(New Size(336, 192), preview.Size)
                 Assert.NotEqual(0, NonWhitePixels(preview))
+            End Using
+
+            ' A text node sized to its words keeps them all at print resolution.
+            designer.InsertTextNodeAtCenter(New Infragistics.Win.UltraWinTree.UltraTreeNode("", "Jane Doe, Designer"))
+            Dim text As TextNode = DirectCast(DiagramOf(designer).Model.Nodes(0), TextNode)
+            Using card As Bitmap = designer.CardAsBitmap(300, False)
+                Dim top As Integer = CInt(text.Location.Y * 300 / 96)
+                Dim inked = (From x In Enumerable.Range(0, card.Width) From y In Enumerable.Range(top, CInt(text.Height * 300 / 96))
+                             Where card.GetPixel(x, y).R < 100 Select x).ToArray()
+                Assert.InRange(inked.Max() - inked.Min(), text.Width * 300 / 96 * 0.8, text.Width * 300 / 96)
             End Using
 
             designer.CurrentPageLayout = designer.PredefinedPageLayouts.GetPageLayoutByManufacturerNameAndSKU("Sigel", "DP839")

@@ -644,7 +644,8 @@ Namespace Syncfusion.Windows.Forms.Diagram
                         Using sf As New StringFormat
                             sf.Alignment = _hAlign
                             sf.LineAlignment = _vAlign
-                            g.DrawString(_text, f, b, RectangleF.Inflate(r, -Padding / 2, -Padding / 2), sf)
+                            ' Half the padding is kept as slack: at other scales (printing, zoom) the text measures a unit wider.
+                            g.DrawString(_text, f, b, RectangleF.Inflate(r, -Padding / 4, -Padding / 4), sf)
                         End Using
                     End Using
                 End Using
