@@ -121,7 +121,6 @@ Namespace Syncfusion.Windows.Forms.Diagram
     ''' corner at the current zoom: DeviceToView of a mouse point divided by the zoom is a model point.
     ''' </summary>
     Public Class DiagramView
-        Friend Const Margin As Integer = 16
         Friend Const RulerSize As Integer = 20
         Private ReadOnly _diagram As Controls.Diagram
         Private _magnification As New Size(100, 100)
@@ -207,6 +206,13 @@ Namespace Syncfusion.Windows.Forms.Diagram
         Friend ReadOnly Property PageOffset() As PointF
             Get
                 Return New PointF(If(_vRuler.Visible, RulerSize, 0) + Margin, If(_hRuler.Visible, RulerSize, 0) + Margin)
+            End Get
+        End Property
+
+        ''' <summary>Room round the page when the diagram scrolls; none in a fixed preview.</summary>
+        Friend ReadOnly Property Margin() As Integer
+            Get
+                Return If(_diagram.HScroll OrElse _diagram.VScroll, 12, 0)
             End Get
         End Property
 
@@ -305,6 +311,7 @@ Namespace Syncfusion.Windows.Forms.Diagram
                 _current = Nothing
             End Try
             If entry.Count > 0 Then Push(entry)
+            _diagram.PruneSelection()
             _diagram.Invalidate()
         End Sub
 
@@ -386,6 +393,7 @@ Namespace Syncfusion.Windows.Forms.Diagram
                 Replaying = False
             End Try
             target.Add(entry)
+            _diagram.PruneSelection()
             _diagram.Invalidate()
         End Sub
 
@@ -453,6 +461,8 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
         Private ReadOnly _selection As NodeCollection
         Private ReadOnly _hBar As New HScrollBar
         Private ReadOnly _vBar As New VScrollBar
+        Private _hScroll As Boolean = True
+        Private _vScroll As Boolean = True
         Private _borderStyle As BorderStyle = BorderStyle.None
         Private _layoutManager As Object
         Private _smartSizeBox As Boolean
@@ -533,21 +543,23 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
 
         Public Shadows Property HScroll() As Boolean
             Get
-                Return _hBar.Visible
+                Return _hScroll
             End Get
             Set(ByVal value As Boolean)
+                _hScroll = value
                 _hBar.Visible = value
-                UpdateScrollBars()
+                OnViewChanged()
             End Set
         End Property
 
         Public Shadows Property VScroll() As Boolean
             Get
-                Return _vBar.Visible
+                Return _vScroll
             End Get
             Set(ByVal value As Boolean)
+                _vScroll = value
                 _vBar.Visible = value
-                UpdateScrollBars()
+                OnViewChanged()
             End Set
         End Property
 
@@ -667,6 +679,15 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             End If
         End Sub
 
+        ''' <summary>Drops from the selection the nodes no longer on the page.</summary>
+        Friend Sub PruneSelection()
+            Dim keep As New ArrayList
+            For Each n As INode In _selection
+                If _model.Nodes.Contains(n) Then keep.Add(n)
+            Next
+            If keep.Count <> _selection.Count Then SelectOnly(keep)
+        End Sub
+
         ''' <summary>The selected nodes that are on the page, in selection order.</summary>
         Private Function SelectedNodes() As ArrayList
             Dim list As New ArrayList
@@ -695,10 +716,10 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             _updatingBars = True
             Try
                 Dim off As PointF = _view.PageOffset
-                Dim clientW As Integer = ClientSize.Width - If(_vBar.Visible, _vBar.Width, 0)
-                Dim clientH As Integer = ClientSize.Height - If(_hBar.Visible, _hBar.Height, 0)
-                SetBar(_hBar, CInt(off.X + _model.Width * _view.ScaleX + DiagramView.Margin), clientW, _view.Origin.X * _view.ScaleX)
-                SetBar(_vBar, CInt(off.Y + _model.Height * _view.ScaleY + DiagramView.Margin), clientH, _view.Origin.Y * _view.ScaleY)
+                Dim clientW As Integer = ClientSize.Width - If(_vScroll, _vBar.Width, 0)
+                Dim clientH As Integer = ClientSize.Height - If(_hScroll, _hBar.Height, 0)
+                SetBar(_hBar, CInt(off.X + _model.Width * _view.ScaleX + _view.Margin), clientW, _view.Origin.X * _view.ScaleX)
+                SetBar(_vBar, CInt(off.Y + _model.Height * _view.ScaleY + _view.Margin), clientH, _view.Origin.Y * _view.ScaleY)
                 Dim o As New PointF(_hBar.Value / _view.ScaleX, _vBar.Value / _view.ScaleY)
                 If o <> _view.Origin Then _view.SetOriginQuietly(o)
             Finally
@@ -709,9 +730,9 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
         Private Shared Sub SetBar(ByVal bar As ScrollBar, ByVal content As Integer, ByVal client As Integer, ByVal position As Single)
             Dim large As Integer = Math.Max(2, client)
             bar.Minimum = 0
+            bar.Maximum = Math.Max(content - 1, large - 1)
             bar.LargeChange = large
             bar.SmallChange = 16
-            bar.Maximum = Math.Max(content - 1, large - 1)
             Dim maxValue As Integer = Math.Max(0, bar.Maximum - large + 1)
             bar.Value = Math.Max(0, Math.Min(maxValue, CInt(position)))
         End Sub
@@ -739,11 +760,13 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             Using shadow As New SolidBrush(Color.FromArgb(90, Color.Black))
                 g.FillRectangle(shadow, 3 / sx, 3 / sy, page.Width, page.Height)
             End Using
+            g.FillRectangle(Brushes.White, page)
             _model.BackgroundStyle.Paint(g, page)
-            If Not _model.BackgroundStyle.Type = BackgroundStyleType.Texture AndAlso _model.BackgroundStyle.Color.A < 255 Then g.FillRectangle(Brushes.White, page)
             If _view.Grid.Visible Then PaintGrid(g, page, sx)
             _model.Draw(g, False)
-            g.DrawRectangle(New Pen(Color.Gray, 0), 0, 0, page.Width, page.Height)
+            Using border As New Pen(Color.Gray, 0)
+                g.DrawRectangle(border, 0, 0, page.Width, page.Height)
+            End Using
             PaintToolPreview(g)
             g.Restore(state)
             g.SmoothingMode = SmoothingMode.None
@@ -754,8 +777,8 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                     g.DrawRectangle(p, r.X, r.Y, r.Width, r.Height)
                 End Using
             End If
-            Dim bottom As Integer = ClientSize.Height - If(_hBar.Visible, _hBar.Height, 0)
-            Dim right As Integer = ClientSize.Width - If(_vBar.Visible, _vBar.Width, 0)
+            Dim bottom As Integer = ClientSize.Height - If(_hScroll, _hBar.Height, 0)
+            Dim right As Integer = ClientSize.Width - If(_vScroll, _vBar.Width, 0)
             Dim millimetres As Boolean = _view.RulerUnits = MeasurementsUnit.Millimeter
             If _view.HorizontalRuler.Visible Then
                 Syncfusion.Diagram.RulerPainter.Paint(g, New System.Drawing.Rectangle(0, 0, right, DiagramView.RulerSize), True, _view.ModelToDevice(PointF.Empty).X, sx, millimetres)
@@ -877,8 +900,8 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             End Select
             _points.Clear()
             _drag = DragKind.None
+            ' The selection is left alone: a SelectionChanged here would replace the drawing tip.
             If _tool IsNot _selectTool Then
-                _selection.Clear()
                 Cursor = Cursors.Cross
             Else
                 Cursor = Cursors.Default
@@ -886,14 +909,15 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             Invalidate()
         End Sub
 
-        Private Sub EndTool()
+        ''' <summary>Back to selecting; ToolDeactivate is raised only when the tool made a node (now selected).</summary>
+        Private Sub EndTool(ByVal madeNode As Boolean)
             Dim finished As Tool = _tool
             _tool = _selectTool
             _points.Clear()
             _drag = DragKind.None
             Cursor = Cursors.Default
             Invalidate()
-            _controller.RaiseToolDeactivate(finished)
+            If madeNode Then _controller.RaiseToolDeactivate(finished)
         End Sub
 
         Private Function Snapped(ByVal p As PointF) As PointF
@@ -1009,6 +1033,7 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                     If moved Then SelectOnly(hits)
                     Invalidate()
                 Case DragKind.Move
+                    If Not moved AndAlso _selection.Count > 1 Then SelectOnly(New Node() {_dragNode})
                     Dim d As PointF = MoveDelta()
                     If moved AndAlso (d.X <> 0 OrElse d.Y <> 0) Then
                         OffsetSelection(d.X, d.Y)
@@ -1041,6 +1066,20 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             End If
         End Sub
 
+        Protected Overrides Sub OnMouseWheel(ByVal e As MouseEventArgs)
+            MyBase.OnMouseWheel(e)
+            Dim v As Integer = _vBar.Value - Math.Sign(e.Delta) * _vBar.SmallChange * 3
+            _vBar.Value = Math.Max(0, Math.Min(Math.Max(0, _vBar.Maximum - _vBar.LargeChange + 1), v))
+        End Sub
+
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            If e.KeyCode = Keys.Delete AndAlso Not e.Handled AndAlso _editor Is Nothing Then
+                Delete()
+                e.Handled = True
+            End If
+        End Sub
+
         Protected Overrides Function IsInputKey(ByVal keyData As Keys) As Boolean
             Select Case keyData And Keys.KeyCode
                 Case Keys.Left, Keys.Right, Keys.Up, Keys.Down
@@ -1052,7 +1091,7 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
         Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
             If keyData = Keys.Escape AndAlso _tool IsNot _selectTool AndAlso _editor Is Nothing Then
                 _points.Clear()
-                EndTool()
+                EndTool(False)
                 Return True
             End If
             Return MyBase.ProcessCmdKey(msg, keyData)
@@ -1109,7 +1148,7 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                     Return
             End Select
             InsertAndSelect(New Node() {node})
-            EndTool()
+            EndTool(True)
         End Sub
 
         Private Sub FinishPoints(ByVal st As ShapeTool)
@@ -1128,7 +1167,7 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                     If pts.Length >= 3 Then node = New Polygon(pts)
             End Select
             If node IsNot Nothing Then InsertAndSelect(New Node() {node})
-            EndTool()
+            EndTool(node IsNot Nothing)
         End Sub
 
         Private Function Near(ByVal a As PointF, ByVal b As PointF) As Boolean
@@ -1207,13 +1246,14 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
                 Return
             End If
             If TypeOf _tool Is TextTool Then
-                If text.Trim().Length > 0 Then
+                Dim made As Boolean = text.Trim().Length > 0
+                If made Then
                     Dim node As New TextNode
                     node.Bounds = _editRect
                     node.Text = text
                     InsertAndSelect(New Node() {node})
                 End If
-                EndTool()
+                EndTool(made)
             End If
         End Sub
 
@@ -1229,6 +1269,8 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
         End Sub
 
         Private Sub OffsetSelection(ByVal dx As Single, ByVal dy As Single)
+            ' Arrow keys typed into the in-place text box move its caret, not the nodes.
+            If _editor IsNot Nothing Then Return
             RunOnSelection(1, Sub(nodes)
                                   For Each n As Node In nodes
                                       n.Location = New PointF(n.Location.X + dx, n.Location.Y + dy)
@@ -1408,6 +1450,7 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
         End Sub
 
         Public Sub Delete()
+            If _editor IsNot Nothing Then Return
             RunOnSelection(1, Sub(nodes)
                                   For Each n As INode In nodes
                                       _model.Nodes.Remove(n)

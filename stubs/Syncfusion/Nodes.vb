@@ -644,7 +644,8 @@ Namespace Syncfusion.Windows.Forms.Diagram
                         Using sf As New StringFormat
                             sf.Alignment = _hAlign
                             sf.LineAlignment = _vAlign
-                            g.DrawString(_text, f, b, RectangleF.Inflate(r, -Padding / 2, -Padding / 2), sf)
+                            ' Half the padding is kept as slack: at other scales (printing, zoom) the text measures a unit wider.
+                            g.DrawString(_text, f, b, RectangleF.Inflate(r, -Padding / 4, -Padding / 4), sf)
                         End Using
                     End Using
                 End Using
@@ -886,13 +887,6 @@ Namespace Syncfusion.Windows.Forms.Diagram
             End Get
         End Property
 
-        ''' <summary>A copy of the first symbol with this name, or Nothing.</summary>
-        Public Function GetSymbol(ByVal symbolName As String) As Symbol
-            For Each n As INode In _nodes
-                If TypeOf n Is Symbol AndAlso n.Name = symbolName Then Return DirectCast(DirectCast(n, Symbol).Clone(), Symbol)
-            Next
-            Return Nothing
-        End Function
     End Class
 
 End Namespace
