@@ -255,7 +255,8 @@ Namespace Infragistics.Win.UltraWinExplorerBar
             item.ListItem.ImageIndex = _shown.Images.Count - 1
         End Sub
 
-        Private Function ItemAt(ByVal p As Point) As UltraExplorerBarItem
+        ''' <summary>The item at a point in client coordinates, or Nothing.</summary>
+        Public Function ItemFromPoint(ByVal p As Point) As UltraExplorerBarItem
             Dim li As ListViewItem = GetItemAt(p.X, p.Y)
             If li Is Nothing Then Return Nothing
             Return TryCast(li.Tag, UltraExplorerBarItem)
@@ -263,13 +264,13 @@ Namespace Infragistics.Win.UltraWinExplorerBar
 
         Protected Overrides Sub OnMouseClick(ByVal e As MouseEventArgs)
             MyBase.OnMouseClick(e)
-            Dim item As UltraExplorerBarItem = ItemAt(e.Location)
+            Dim item As UltraExplorerBarItem = ItemFromPoint(e.Location)
             If item IsNot Nothing Then RaiseEvent ItemClick(Me, New ItemEventArgs(item))
         End Sub
 
         Protected Overrides Sub OnMouseDoubleClick(ByVal e As MouseEventArgs)
             MyBase.OnMouseDoubleClick(e)
-            Dim item As UltraExplorerBarItem = ItemAt(e.Location)
+            Dim item As UltraExplorerBarItem = ItemFromPoint(e.Location)
             If item IsNot Nothing Then RaiseEvent ItemDoubleClick(Me, New ItemEventArgs(item))
         End Sub
 
