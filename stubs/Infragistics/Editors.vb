@@ -250,29 +250,35 @@ Namespace Infragistics.Win.UltraWinEditors
                 b.Dispose()
             Next
             _buttons.Clear()
-            Dim x As Integer = ItemOrigin.X, y As Integer = ItemOrigin.Y
             For i As Integer = 0 To Items.Count - 1
                 Dim b As New RadioButton With {.Text = Items(i).DisplayText, .AutoSize = True, .Checked = (i = _checked), .Tag = i}
                 If ItemAppearance IsNot Nothing AndAlso ItemAppearance.ForeColor <> Color.Empty Then b.ForeColor = ItemAppearance.ForeColor
                 Controls.Add(b)
-                If y > ItemOrigin.Y AndAlso y + b.PreferredSize.Height > Height Then
-                    y = ItemOrigin.Y
-                    x += ItemSpacingHorizontal + MaxWidth()
-                End If
-                b.Location = New Point(x, y)
-                y += b.PreferredSize.Height + ItemSpacingVertical
                 _buttons.Add(b)
                 AddHandler b.CheckedChanged, AddressOf ButtonChecked
             Next
+            ArrangeButtons()
         End Sub
 
-        Private Function MaxWidth() As Integer
-            Dim w As Integer = 0
+        ''' <summary>Items go down, and on into a new column where the set's height ends; again whenever it is resized.</summary>
+        Private Sub ArrangeButtons()
+            Dim x As Integer = ItemOrigin.X, y As Integer = ItemOrigin.Y, column As Integer = 0
             For Each b As RadioButton In _buttons
-                w = Math.Max(w, b.PreferredSize.Width)
+                If y > ItemOrigin.Y AndAlso y + b.PreferredSize.Height > Height Then
+                    y = ItemOrigin.Y
+                    x += ItemSpacingHorizontal + column
+                    column = 0
+                End If
+                b.Location = New Point(x, y)
+                y += b.PreferredSize.Height + ItemSpacingVertical
+                column = Math.Max(column, b.PreferredSize.Width)
             Next
-            Return w
-        End Function
+        End Sub
+
+        Protected Overrides Sub OnResize(ByVal e As EventArgs)
+            MyBase.OnResize(e)
+            ArrangeButtons()
+        End Sub
 
         Private Sub ButtonChecked(ByVal sender As Object, ByVal e As EventArgs)
             Dim b As RadioButton = DirectCast(sender, RadioButton)

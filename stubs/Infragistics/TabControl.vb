@@ -216,6 +216,20 @@ Namespace Infragistics.Win.UltraWinTabControl
             If Not _quiet Then CheckSelection()
         End Sub
 
+        ''' <summary>
+        ''' When the form scales (AutoScaleBaseSize), the pages take the new size from this control
+        ''' first; their layout waits, so anchored controls on them are scaled once, not twice.
+        ''' </summary>
+        Protected Overrides Sub ScaleCore(ByVal dx As Single, ByVal dy As Single)
+            For Each p As TabPage In TabPages
+                p.SuspendLayout()
+            Next
+            MyBase.ScaleCore(dx, dy)
+            For Each p As TabPage In TabPages
+                p.ResumeLayout()
+            Next
+        End Sub
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
