@@ -353,6 +353,13 @@ Namespace Infragistics.Win.UltraWinTree
             MyBase.Update()
         End Sub
 
+        ''' <summary>The pressed node becomes the active one at once, so a drag that starts from it carries it.</summary>
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            Dim n As TreeNode = GetNodeAt(e.X, e.Y)
+            MyBase.OnMouseDown(e)
+            If e.Button = MouseButtons.Left AndAlso n IsNot Nothing AndAlso n IsNot SelectedNode Then SelectedNode = n
+        End Sub
+
         Protected Overrides Sub OnAfterSelect(ByVal e As TreeViewEventArgs)
             MyBase.OnAfterSelect(e)
             RaiseEvent AfterSelect(Me, New SelectEventArgs(SelectedNodes))
