@@ -604,15 +604,15 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub mnuHelpBRITEREXBusinessCardCreatorHomePage_Click(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs)
-        System.Diagnostics.Process.Start("http://www.cardcreatorvendor.example/windows/businesscardsoftware.html")
+        System.Diagnostics.Process.Start("xdg-open", "http://www.cardcreatorvendor.example/windows/businesscardsoftware.html")
     End Sub
 
     Private Sub mnuHelpBRITEREXSoftwareHomePage_Click(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs)
-        System.Diagnostics.Process.Start("http://www.cardcreatorvendor.example")
+        System.Diagnostics.Process.Start("xdg-open", "http://www.cardcreatorvendor.example")
     End Sub
 
     Private Sub mnuHelpTechnicalSupport_Click(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs)
-        System.Diagnostics.Process.Start("http://www.cardcreatorvendor.example/contact.php")
+        System.Diagnostics.Process.Start("xdg-open", "http://www.cardcreatorvendor.example/contact.php")
     End Sub
 
 
