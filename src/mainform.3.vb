@@ -101,6 +101,8 @@ Partial Public Class MainForm
         If windowX = -1 Or windowY = -1 Then
             Me.StartPosition = FormStartPosition.CenterScreen
         Else
+            ' Mono centres a CenterScreen form after Load, so the saved place needs Manual.
+            Me.StartPosition = FormStartPosition.Manual
             Me.Left = windowX
             Me.Top = windowY
         End If

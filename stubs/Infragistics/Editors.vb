@@ -260,18 +260,19 @@ Namespace Infragistics.Win.UltraWinEditors
             ArrangeButtons()
         End Sub
 
-        ''' <summary>Items go down, and on into a new column where the set's height ends; again whenever it is resized.</summary>
+        ''' <summary>Items go across, and on into a new row where the set's width ends; again whenever it is resized.</summary>
         Private Sub ArrangeButtons()
-            Dim x As Integer = ItemOrigin.X, y As Integer = ItemOrigin.Y, column As Integer = 0
+            Dim x As Integer = ItemOrigin.X, y As Integer = ItemOrigin.Y, row As Integer = 0
             For Each b As RadioButton In _buttons
-                If y > ItemOrigin.Y AndAlso y + b.PreferredSize.Height > Height Then
-                    y = ItemOrigin.Y
-                    x += ItemSpacingHorizontal + column
-                    column = 0
+                Dim size As Size = b.PreferredSize
+                If x > ItemOrigin.X AndAlso x + size.Width > Width Then
+                    x = ItemOrigin.X
+                    y += row + ItemSpacingVertical
+                    row = 0
                 End If
                 b.Location = New Point(x, y)
-                y += b.PreferredSize.Height + ItemSpacingVertical
-                column = Math.Max(column, b.PreferredSize.Width)
+                x += size.Width + ItemSpacingHorizontal
+                row = Math.Max(row, size.Height)
             Next
         End Sub
 
