@@ -20,7 +20,7 @@ Public Class AboutForm
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbBRITEREXSoftware.LinkClicked
         ' The designer's link text repeats this address, so update both together.
-        System.Diagnostics.Process.Start("http://www.cardcreator.example")
+        System.Diagnostics.Process.Start("xdg-open", "http://www.cardcreator.example")
     End Sub
 
 
