@@ -637,6 +637,9 @@ Namespace Infragistics.Win.UltraWinToolbars
                 area.Controls.Add(r)
             Next
             area.Height = total
+            ' The bars keep their height when the form scales its fonts (AutoScaleBaseSize).
+            area.AutoSize = True
+            area.AutoSizeMode = AutoSizeMode.GrowAndShrink
         End Sub
     End Class
 
