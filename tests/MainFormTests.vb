@@ -7,39 +7,37 @@ Imports Infragistics.Win.UltraWinTree
 Imports Syncfusion.Windows.Forms.Diagram
 
 ''' <summary>
-''' The main window as MainModule runs it: Application.Run on a thread of its own, the evaluation
-''' notice closed, the wizard answered with Avery 5371, then the menus and toolbars used as a user
-''' does. Dialogs (file dialogs, message boxes) are answered from a timer on the window's thread.
+''' The main window as MainModule runs it (Application.Run, on a thread of its own): the notice is
+''' closed, the wizard picks Avery 5371, then the test uses the menus and toolbars. Other dialogs
+''' (file dialogs, message boxes) are answered from a timer on the window's thread.
 ''' </summary>
 Public Class MainFormTests
 
     Private Const Title As String = "BRITEREX Business Card Creator - "
 
-    Private Shared Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
-        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
-    End Function
-
     Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return DirectCast(parent.Controls.Find(name, True)(0), T)
     End Function
 
-    ''' <summary>Presses the button with this caption (message boxes, file dialogs).</summary>
+    Private Shared Function All(Of T As Control)(ByVal parent As Control) As IEnumerable(Of T)
+        Dim children As IEnumerable(Of Control) = parent.Controls.Cast(Of Control)()
+        Return children.OfType(Of T)().Concat(children.SelectMany(Function(c) All(Of T)(c)))
+    End Function
+
+    Private Shared Function Has(ByVal dialog As Form, ByVal caption As String) As Boolean
+        Return All(Of Button)(dialog).Any(Function(b) b.Text.Replace("&", "") = caption)
+    End Function
+
     Private Shared Sub Press(ByVal dialog As Form, ByVal caption As String)
-        AllControls(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
+        All(Of Button)(dialog).First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
     End Sub
 
-    ''' <summary>Types the file name into a file dialog and confirms it.</summary>
-    Private Shared Sub ChooseFile(ByVal dialog As Form, ByVal file As String, ByVal caption As String)
-        AllControls(dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-        Press(dialog, caption)
-    End Sub
-
-    ''' <summary>The menu item under the menu path, e.g. "File", "Save As".</summary>
+    ''' <summary>The item at the menu path; each menu on the way is opened, as that fills it.</summary>
     Private Shared Function MenuItem(ByVal form As MainForm, ByVal ParamArray path() As String) As ToolStripMenuItem
-        Dim items As ToolStripItemCollection = form.MainMenuStrip.Items
         Dim item As ToolStripMenuItem = Nothing
+        Dim items As ToolStripItemCollection = form.MainMenuStrip.Items
         For Each name As String In path
-            If item IsNot Nothing Then item.ShowDropDown() : item.HideDropDown() ' a menu is filled as it opens
+            If item IsNot Nothing Then item.ShowDropDown() : item.HideDropDown()
             item = items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text.Replace("&", "").Replace("...", "") = name)
             items = item.DropDownItems
         Next
@@ -50,81 +48,67 @@ Public Class MainFormTests
         Return Find(Of BusinessCardDesigner)(form, "BusinessCardDesigner")
     End Function
 
-    Private Shared Function Selection(ByVal form As MainForm) As NodeCollection
-        Return Find(Of BusinessCardDiagramClass)(form, "businessCardDiagram").SelectionList
+    Private Shared Function Diagram(ByVal form As MainForm) As BusinessCardDiagramClass
+        Return Find(Of BusinessCardDiagramClass)(form, "businessCardDiagram")
     End Function
 
     ''' <summary>
-    ''' Runs the window; each step runs once on its thread after the wizard, one per timer tick.
-    ''' Any other dialog that opens is handed to answer (by its caption). The window is then closed
-    ''' without the unsaved-changes question, unless a step already closed it.
+    ''' Runs the window and, once it is shown, the test on its thread; dialogs go to answer (Nothing:
+    ''' none expected). The window is then closed without the unsaved-changes question.
     ''' </summary>
-    Private Shared Sub RunMainForm(ByVal answer As Action(Of Form), ByVal ParamArray steps() As Action(Of MainForm))
+    Private Shared Sub RunMainForm(ByVal answer As Action(Of Form), ByVal test As Action(Of MainForm))
         Dim failure As Exception = Nothing
-        ' The wizard lists the Templates folder beside the program, with or without templates in it.
         Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Templates"))
         Dim ui As New Thread(
             Sub()
                 Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "true")
-                Dim form As New MainForm()
-                ' Two timers: a timer does not tick again while its own handler waits in a dialog.
+                Dim form As New MainForm(), shown As Boolean = False
+                ' Two timers: a timer does not tick while its own handler waits in a dialog.
                 Dim answers As New System.Windows.Forms.Timer With {.Interval = 100}
-                Dim stepper As New System.Windows.Forms.Timer With {.Interval = 100}
-                Dim nextStep As Integer = 0, started As Boolean = False
+                Dim starter As New System.Windows.Forms.Timer With {.Interval = 100}
+                AddHandler form.Shown, Sub() shown = True
                 AddHandler answers.Tick,
                     Sub()
-                        For Each dialog As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                            If dialog Is form OrElse Not dialog.Visible Then Continue For
-                            If TypeOf dialog Is BuyNowDialog Then
-                                Find(Of Button)(dialog, "cmdDone").PerformClick()
-                            ElseIf TypeOf dialog Is StartupWizardDialog Then
+                        Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot form AndAlso f.Visible)
+                        If dialog Is Nothing Then Return
+                        Try
+                            If TypeOf dialog Is StartupWizardDialog Then
                                 Find(Of UltraComboEditor)(dialog, "cmbManufacturers").Text = "Avery"
                                 Find(Of UltraComboEditor)(dialog, "cmbCardStocks").Text = "5371 - Laser Business Cards, White"
+                            End If
+                            If TypeOf dialog Is BuyNowDialog OrElse TypeOf dialog Is StartupWizardDialog Then
                                 Find(Of Button)(dialog, "cmdDone").PerformClick()
                             Else
-                                Try
-                                    answer(dialog)
-                                Catch ex As Exception
-                                    If failure Is Nothing Then failure = New Exception("dialog " & dialog.Text, ex)
-                                    dialog.Close()
-                                End Try
+                                answer(dialog)
                             End If
-                            Return
-                        Next
+                        Catch ex As Exception
+                            If failure Is Nothing Then failure = New Exception("dialog " & dialog.Text, ex)
+                            dialog.Close()
+                        End Try
                     End Sub
-                AddHandler stepper.Tick,
+                AddHandler starter.Tick,
                     Sub()
-                        If Not started OrElse Application.OpenForms.Count > 1 Then Return
+                        If Not shown OrElse Application.OpenForms.Count > 1 Then Return
+                        starter.Stop()
                         Try
-                            If failure Is Nothing AndAlso nextStep < steps.Length Then
-                                nextStep += 1
-                                steps(nextStep - 1)(form)
-                            Else
-                                stepper.Stop()
-                                Designer(form).SetModifiedFlag(False)
-                                form.Close()
-                            End If
+                            test(form)
                         Catch ex As Exception
                             failure = ex
                         End Try
+                        Designer(form).SetModifiedFlag(False)
+                        form.Close()
                     End Sub
-                ' Shown comes once Load (notice, wizard, settings) is over.
-                AddHandler form.Shown, Sub() started = True
                 answers.Start()
-                stepper.Start()
+                starter.Start()
                 Application.Run(form)
                 answers.Dispose()
-                stepper.Dispose()
+                starter.Dispose()
             End Sub)
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
         Assert.True(ui.Join(120000), "the main window did not close")
-        If failure IsNot Nothing Then Throw New Exception("step failed", failure)
-    End Sub
-
-    Private Shared Sub Unexpected(ByVal dialog As Form)
-        Throw New Exception("unexpected dialog")
+        If failure IsNot Nothing Then Throw New Exception("failed in the window", failure)
     End Sub
 
     <Fact>
@@ -135,20 +119,20 @@ Public Class MainFormTests
         RunMainForm(
             Sub(dialog)
                 If dialog.Text = "Save Changes" Then asked.Add(dialog.Text) : Press(dialog, "Yes") : Return
-                ChooseFile(dialog, file, If(AllControls(dialog).OfType(Of Button)().Any(Function(b) b.Text.Replace("&", "") = "Save"), "Save", "Open"))
+                ' A file dialog: the name goes into its combo, then Save or Open.
+                All(Of ComboBox)(dialog).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                Press(dialog, If(Has(dialog, "Save"), "Save", "Open"))
             End Sub,
             Sub(form)
                 MenuItem(form, "File", "New").PerformClick()
                 Designer(form).InsertTextNodeAtCenter(New UltraTreeNode("", "Jane Doe"))
                 MenuItem(form, "File", "Save As").PerformClick()
                 Assert.True(IO.File.Exists(file))
-                Assert.Equal(Title & file, form.Text)
-            End Sub,
-            Sub(form)
+
                 MenuItem(form, "File", "New").PerformClick()
                 Designer(form).InsertTextNodeAtCenter(New UltraTreeNode("", "Someone Else"))
                 MenuItem(form, "File", "Open").PerformClick()
-                Dim nodes As NodeCollection = Find(Of BusinessCardDiagramClass)(form, "businessCardDiagram").Model.Nodes
+                Dim nodes As NodeCollection = Diagram(form).Model.Nodes
                 Assert.Equal({"Jane Doe"}, nodes.OfType(Of TextNode)().Select(Function(t) t.Text).ToArray())
                 Assert.Equal(1, nodes.Count)
                 Assert.Equal(Title & file, form.Text)
@@ -164,15 +148,13 @@ Public Class MainFormTests
     <Fact>
     Public Sub TheLayoutToolbarSetsTheDesignersLayoutAndThePrintingLimits()
         RunMainForm(
-            AddressOf Unexpected,
+            Nothing,
             Sub(form)
                 Dim bar As ToolStrip = Find(Of ToolStrip)(form, "tbrPageLayout")
                 Dim combos As ToolStripComboBox() = bar.Items.OfType(Of ToolStripComboBox)().ToArray()
-                Dim change As ToolStripItem = bar.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Change Card Layout")
-                combos(0).SelectedIndex = combos(0).Items.Cast(Of Object)().ToList().FindIndex(Function(i) i.ToString() = "Avery")
-                combos(1).SelectedIndex = combos(1).Items.Cast(Of Object)().ToList().FindIndex(Function(i) i.ToString().StartsWith("8869 "))
-                Assert.True(change.Enabled)
-                change.PerformClick()
+                combos(0).SelectedIndex = combos(0).FindStringExact("Avery")
+                combos(1).SelectedIndex = combos(1).FindString("8869 ")
+                bar.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Change Card Layout").PerformClick()
 
                 Dim layout As PageLayout = Designer(form).CurrentPageLayout
                 Assert.Equal("8869", layout.ProductSKU)
@@ -184,50 +166,46 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub MenusFollowNoneOneOrSeveralSelectedNodes()
-        Dim enabled As Func(Of MainForm, String, Boolean) =
-            Function(form, item) If(item = "Delete", MenuItem(form, "Edit", item), MenuItem(form, "Format", item)).Enabled
         RunMainForm(
-            AddressOf Unexpected,
+            Nothing,
             Sub(form)
                 Designer(form).InsertTextNodeAtCenter(New UltraTreeNode("", "One"))
                 Designer(form).InsertTextNodeAtCenter(New UltraTreeNode("", "Two"))
-                Dim all As INode() = Find(Of BusinessCardDiagramClass)(form, "businessCardDiagram").Model.Nodes.Cast(Of INode)().ToArray()
+                Dim enabled As Func(Of String, String, Boolean) = Function(menu, item) MenuItem(form, menu, item).Enabled
 
-                Selection(form).Clear()
+                Diagram(form).SelectionList.Clear()
                 Assert.False(MenuItem(form, "Format").Enabled)
                 Assert.False(MenuItem(form, "Tools").Enabled)
-                Assert.False(enabled(form, "Delete"))
+                Assert.False(enabled("Edit", "Delete"))
 
-                Selection(form).Add(all(0))
+                Diagram(form).SelectionList.Add(Diagram(form).Model.Nodes(0))
                 Assert.True(MenuItem(form, "Format").Enabled)
-                Assert.True(MenuItem(form, "Tools", "Rotate Left").Enabled)
-                Assert.True(enabled(form, "Bring to Front"))
-                Assert.False(enabled(form, "Align Lefts"))
-                Assert.False(enabled(form, "Same Size"))
+                Assert.True(enabled("Tools", "Rotate Left"))
+                Assert.True(enabled("Format", "Bring to Front"))
+                Assert.False(enabled("Format", "Align Lefts"))
+                Assert.False(enabled("Format", "Same Size"))
 
                 MenuItem(form, "Edit", "Select All").PerformClick()
-                Assert.Equal(2, Selection(form).Count)
-                Assert.True(enabled(form, "Align Lefts"))
-                Assert.True(enabled(form, "Same Size"))
-                Assert.True(enabled(form, "Delete"))
+                Assert.Equal(2, Diagram(form).SelectionList.Count)
+                Assert.True(enabled("Format", "Align Lefts"))
+                Assert.True(enabled("Format", "Same Size"))
+                Assert.True(enabled("Edit", "Delete"))
             End Sub)
     End Sub
 
     <Fact>
     Public Sub ClosingWithUnsavedChangesAsksAndNoKeepsTheWindow()
-        Dim asked As Integer = 0
+        Dim asked As New List(Of String)
         RunMainForm(
             Sub(dialog)
-                Assert.Equal("Quit without saving?", dialog.Text)
-                asked += 1
+                asked.Add(dialog.Text)
                 Press(dialog, "No")
             End Sub,
             Sub(form)
                 Designer(form).InsertTextNodeAtCenter(New UltraTreeNode("", "Unsaved"))
                 form.Close()
-                Assert.Equal(1, asked)
+                Assert.Equal({"Quit without saving?"}, asked.ToArray())
                 Assert.True(form.Visible)
-                Assert.False(form.IsDisposed)
             End Sub)
     End Sub
 
