@@ -1,0 +1,212 @@
+Imports System.Linq
+Imports System.Threading
+Imports System.Windows.Forms
+Imports BusinessCardVersion3
+Imports Infragistics.Win.UltraWinEditors
+Imports Infragistics.Win.UltraWinTree
+Imports Syncfusion.Windows.Forms.Diagram
+
+''' <summary>
+''' The main window as MainModule runs it (Application.Run, on a thread of its own): the notice is
+''' closed, the wizard picks Avery 5371, then the test uses the menus and toolbars. Other dialogs
+''' (file dialogs, message boxes) are answered from a timer on the window's thread.
+''' </summary>
+Public Class MainFormTests
+
+    Private Const Title As String = "BRITEREX Business Card Creator - "
+
+    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return DirectCast(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Function All(Of T As Control)(ByVal parent As Control) As IEnumerable(Of T)
+        Dim children As IEnumerable(Of Control) = parent.Controls.Cast(Of Control)()
+        Return children.OfType(Of T)().Concat(children.SelectMany(Function(c) All(Of T)(c)))
+    End Function
+
+    Private Shared Function Has(ByVal dialog As Form, ByVal caption As String) As Boolean
+        Return All(Of Button)(dialog).Any(Function(b) b.Text.Replace("&", "") = caption)
+    End Function
+
+    Private Shared Sub Press(ByVal dialog As Form, ByVal caption As String)
+        All(Of Button)(dialog).First(Function(b) b.Text.Replace("&", "") = caption).PerformClick()
+    End Sub
+
+    ''' <summary>The item at the menu path; each menu on the way is opened, as that fills it.</summary>
+    Private Shared Function MenuItem(ByVal form As MainForm, ByVal ParamArray path() As String) As ToolStripMenuItem
+        Dim item As ToolStripMenuItem = Nothing
+        Dim items As ToolStripItemCollection = form.MainMenuStrip.Items
+        For Each name As String In path
+            If item IsNot Nothing Then item.ShowDropDown() : item.HideDropDown()
+            item = items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text.Replace("&", "").Replace("...", "") = name)
+            items = item.DropDownItems
+        Next
+        Return item
+    End Function
+
+    Private Shared Function Designer(ByVal form As MainForm) As BusinessCardDesigner
+        Return Find(Of BusinessCardDesigner)(form, "BusinessCardDesigner")
+    End Function
+
+    Private Shared Function Diagram(ByVal form As MainForm) As BusinessCardDiagramClass
+        Return Find(Of BusinessCardDiagramClass)(form, "businessCardDiagram")
+    End Function
+
+    ''' <summary>
+    ''' Runs the window and, once it is shown, the test on its thread; dialogs go to answer (Nothing:
+    ''' none expected). The window is then closed without the unsaved-changes question.
+    ''' </summary>
+    Private Shared Sub RunMainForm(ByVal answer As Action(Of Form), ByVal test As Action(Of MainForm))
+        Dim failure As Exception = Nothing
+        Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Templates"))
+        Dim ui As New Thread(
+            Sub()
+                Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "true")
+                Dim form As New MainForm(), shown As Boolean = False
+                ' Two timers: a timer does not tick while its own handler waits in a dialog.
+                Dim answers As New System.Windows.Forms.Timer With {.Interval = 100}
+                Dim starter As New System.Windows.Forms.Timer With {.Interval = 100}
+                AddHandler form.Shown, Sub() shown = True
+                AddHandler answers.Tick,
+                    Sub()
+                        Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot form AndAlso f.Visible)
+                        If dialog Is Nothing Then Return
+                        Try
+                            If TypeOf dialog Is StartupWizardDialog Then
+                                Find(Of UltraComboEditor)(dialog, "cmbManufacturers").Text = "Avery"
+                                Find(Of UltraComboEditor)(dialog, "cmbCardStocks").Text = "5371 - Laser Business Cards, White"
+                            End If
+                            If TypeOf dialog Is BuyNowDialog OrElse TypeOf dialog Is StartupWizardDialog Then
+                                Find(Of Button)(dialog, "cmdDone").PerformClick()
+                            Else
+                                answer(dialog)
+                            End If
+                        Catch ex As Exception
+                            If failure Is Nothing Then failure = New Exception("dialog " & dialog.Text, ex)
+                            dialog.Close()
+                        End Try
+                    End Sub
+                AddHandler starter.Tick,
+                    Sub()
+                        If Not shown OrElse Application.OpenForms.Count > 1 Then Return
+                        starter.Stop()
+                        Try
+                            test(form)
+                        Catch ex As Exception
+                            failure = ex
+                        End Try
+                        Designer(form).SetModifiedFlag(False)
+                        form.Close()
+                    End Sub
+                answers.Start()
+                starter.Start()
+                Application.Run(form)
+                answers.Dispose()
+                starter.Dispose()
+            End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        Assert.True(ui.Join(120000), "the main window did not close")
+        If failure IsNot Nothing Then Throw New Exception("failed in the window", failure)
+    End Sub
+
+    <Fact>
+    Public Sub NewSaveAsAndOpenRoundTripACardIntoTheRecentFilesAndTheTitle()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "mainform-test.abc")
+        IO.File.Delete(file)
+        Dim asked As New List(Of String)
+        RunMainForm(
+            Sub(dialog)
+                If dialog.Text = "Save Changes" Then asked.Add(dialog.Text) : Press(dialog, "Yes") : Return
+                ' A file dialog: the name goes into its combo, then Save or Open.
+                All(Of ComboBox)(dialog).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                Press(dialog, If(Has(dialog, "Save"), "Save", "Open"))
+            End Sub,
+            Sub(form)
+                MenuItem(form, "File", "New").PerformClick()
+                Designer(form).InsertTextNodeAtCenter(New UltraTreeNode("", "Jane Doe"))
+                MenuItem(form, "File", "Save As").PerformClick()
+                Assert.True(IO.File.Exists(file))
+
+                MenuItem(form, "File", "New").PerformClick()
+                Designer(form).InsertTextNodeAtCenter(New UltraTreeNode("", "Someone Else"))
+                MenuItem(form, "File", "Open").PerformClick()
+                Dim nodes As NodeCollection = Diagram(form).Model.Nodes
+                Assert.Equal({"Jane Doe"}, nodes.OfType(Of TextNode)().Select(Function(t) t.Text).ToArray())
+                Assert.Equal(1, nodes.Count)
+                Assert.Equal(Title & file, form.Text)
+                Dim recent As ToolStripMenuItem = MenuItem(form, "File", "Recent Files")
+                recent.ShowDropDown()
+                Assert.Equal(file, recent.DropDownItems(0).Text)
+                recent.HideDropDown()
+            End Sub)
+        Assert.Equal({"Save Changes"}, asked.ToArray())
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub TheLayoutToolbarSetsTheDesignersLayoutAndThePrintingLimits()
+        RunMainForm(
+            Nothing,
+            Sub(form)
+                Dim bar As ToolStrip = Find(Of ToolStrip)(form, "tbrPageLayout")
+                Dim combos As ToolStripComboBox() = bar.Items.OfType(Of ToolStripComboBox)().ToArray()
+                combos(0).SelectedIndex = combos(0).FindStringExact("Avery")
+                combos(1).SelectedIndex = combos(1).FindString("8869 ")
+                bar.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Change Card Layout").PerformClick()
+
+                Dim layout As PageLayout = Designer(form).CurrentPageLayout
+                Assert.Equal("8869", layout.ProductSKU)
+                Assert.Equal(8, layout.NumberAcross * layout.NumberDown)
+                Assert.Equal(8, Find(Of UltraNumericEditor)(form, "txtStartCard").MaxValue)
+                Assert.Equal(8, Find(Of UltraNumericEditor)(form, "txtNumberOfCards").Value)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MenusFollowNoneOneOrSeveralSelectedNodes()
+        RunMainForm(
+            Nothing,
+            Sub(form)
+                Designer(form).InsertTextNodeAtCenter(New UltraTreeNode("", "One"))
+                Designer(form).InsertTextNodeAtCenter(New UltraTreeNode("", "Two"))
+                Dim enabled As Func(Of String, String, Boolean) = Function(menu, item) MenuItem(form, menu, item).Enabled
+
+                Diagram(form).SelectionList.Clear()
+                Assert.False(MenuItem(form, "Format").Enabled)
+                Assert.False(MenuItem(form, "Tools").Enabled)
+                Assert.False(enabled("Edit", "Delete"))
+
+                Diagram(form).SelectionList.Add(Diagram(form).Model.Nodes(0))
+                Assert.True(MenuItem(form, "Format").Enabled)
+                Assert.True(enabled("Tools", "Rotate Left"))
+                Assert.True(enabled("Format", "Bring to Front"))
+                Assert.False(enabled("Format", "Align Lefts"))
+                Assert.False(enabled("Format", "Same Size"))
+
+                MenuItem(form, "Edit", "Select All").PerformClick()
+                Assert.Equal(2, Diagram(form).SelectionList.Count)
+                Assert.True(enabled("Format", "Align Lefts"))
+                Assert.True(enabled("Format", "Same Size"))
+                Assert.True(enabled("Edit", "Delete"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithUnsavedChangesAsksAndNoKeepsTheWindow()
+        Dim asked As New List(Of String)
+        RunMainForm(
+            Sub(dialog)
+                asked.Add(dialog.Text)
+                Press(dialog, "No")
+            End Sub,
+            Sub(form)
+                Designer(form).InsertTextNodeAtCenter(New UltraTreeNode("", "Unsaved"))
+                form.Close()
+                Assert.Equal({"Quit without saving?"}, asked.ToArray())
+                Assert.True(form.Visible)
+            End Sub)
+    End Sub
+
+End Class
