@@ -389,9 +389,9 @@ Partial Public Class MainForm
                 ' slots 11 to 14.
                 cardPrintIndex = cardPrintIndex + 1
                 If (cardPrintIndex >= CInt(txtStartCard.Value)) And (cardPrintIndex <= (CInt(txtStartCard.Value) + CInt(txtNumberOfCards.Value) - 1)) Then
-                    ' Only a position is passed, so the drawn size comes from the bitmap's own
-                    ' size and resolution, not from CardWidth or CardHeight.
-                    e.Graphics.DrawImage(_printCardBitmap, New PointF(currentX, currentY))
+                    ' The card's own width and height are passed: at a bare position, Mono sizes
+                    ' the bitmap by the page's dpi, not by the bitmap's own resolution.
+                    e.Graphics.DrawImage(_printCardBitmap, New RectangleF(currentX, currentY, BusinessCardDesigner.CurrentPageLayout.CardWidth, BusinessCardDesigner.CurrentPageLayout.CardHeight))
                 End If
 
                 ' Example in inches: margin 0.75, card width 3.5 and spacing 0.25 place the two

@@ -14,6 +14,15 @@ Namespace Infragistics.Win.Printing
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
         End Sub
+
+        ''' <summary>
+        ''' Mono makes the printer's sheet from DefaultPageSettings before the first page and does not
+        ''' resize it for the paper and orientation that QueryPageSettings gives; they are asked first here.
+        ''' </summary>
+        Protected Overrides Sub OnBeginPrint(ByVal e As System.Drawing.Printing.PrintEventArgs)
+            MyBase.OnBeginPrint(e)
+            OnQueryPageSettings(New System.Drawing.Printing.QueryPageSettingsEventArgs(DefaultPageSettings))
+        End Sub
     End Class
 
     Public Class PreviewSettings
