@@ -131,7 +131,6 @@ Partial Public Class MainForm
         myDialog.ShowDialog(BusinessCardDesigner.CurrentPageLayout)
         If myDialog.DialogResult = Windows.Forms.DialogResult.OK Then
             inPrintPreviewMode = False
-            printDocument.PrinterSettings.PrinterName = cmbInstalledPrinters.Text
             cmbInstalledPrinters.Text = myDialog.SelectedPrinter
             txtStartCard.Text = myDialog.StartCard.ToString
             txtNumberOfCards.Text = myDialog.NumberOfCards.ToString
@@ -150,7 +149,6 @@ Partial Public Class MainForm
         If myDialog.DialogResult = Windows.Forms.DialogResult.OK Then
             inPrintPreviewMode = False
 
-            printDocument.PrinterSettings.PrinterName = cmbInstalledPrinters.Text
             cmbInstalledPrinters.Text = myDialog.SelectedPrinter
 
             ' The current start and count are kept here and written back after printing. This way
@@ -159,12 +157,12 @@ Partial Public Class MainForm
             startOfCards = CInt(txtStartCard.Value)
 
             txtStartCard.Value = myDialog.StartCard.ToString
-            ' The count is clamped to one sheet (NumberAcross * NumberDown). With 2 across and 5
-            ' down, a count of 25 becomes 10.
-            If numberOfCards <= (BusinessCardDesigner.CurrentPageLayout.NumberAcross * BusinessCardDesigner.CurrentPageLayout.NumberDown) Then
+            ' The count is clamped to the slots left on one sheet from the start card. With 2
+            ' across and 5 down and start card 3, a count of 25 becomes 8.
+            If numberOfCards <= (BusinessCardDesigner.CurrentPageLayout.NumberAcross * BusinessCardDesigner.CurrentPageLayout.NumberDown - myDialog.StartCard + 1) Then
                 txtNumberOfCards.Value = numberOfCards
             Else
-                txtNumberOfCards.Value = BusinessCardDesigner.CurrentPageLayout.NumberAcross * BusinessCardDesigner.CurrentPageLayout.NumberDown
+                txtNumberOfCards.Value = BusinessCardDesigner.CurrentPageLayout.NumberAcross * BusinessCardDesigner.CurrentPageLayout.NumberDown - myDialog.StartCard + 1
             End If
 
             ' Reset before printing so the slot count starts at the first slot of the sheet.
@@ -177,6 +175,9 @@ Partial Public Class MainForm
             _printCardBitmap = BusinessCardDesigner.CardOutlineBitmap
 
             Try
+                ' Mono's PrinterName throws a NullReferenceException for a name that is not installed.
+                If Not cmbInstalledPrinters.IsItemInList(cmbInstalledPrinters.Text) Then Throw New InvalidPrinterException(printDocument.PrinterSettings)
+                printDocument.PrinterSettings.PrinterName = cmbInstalledPrinters.Text
                 printDocument.Print()
                 ' The printer is stored as the default only when Print returned without an
                 ' exception.

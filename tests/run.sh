@@ -3,6 +3,8 @@
 # copied beside them (the program reads its data from beside the running executable).
 set -euo pipefail
 cd "$(dirname "$0")"
+# The PDF printer the printing tests print to: cupsd started and printer "PDF" added when missing.
+bash ../scripts/printer.sh
 dotnet build BusinessCardVersion3.Tests.vbproj -nologo -v q
 out=bin/Debug/net48
 log=$(mktemp)

@@ -1,0 +1,191 @@
+Imports System.Collections.Generic
+Imports System.Drawing
+Imports System.Drawing.Printing
+Imports System.Linq
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports BusinessCardVersion3
+Imports Infragistics.Win.UltraWinEditors
+Imports Infragistics.Win.UltraWinTabControl
+
+''' <summary>
+''' File > Print, the outline test page and the Print button, through the main window on Avery 8371
+''' (2 across, 5 down: 10 slots a sheet). Each test runs the window on a thread of its own; a timer
+''' answers the start dialogs, the print dialog and the message boxes (keeping their captions).
+''' </summary>
+Public Class PrintingTests
+
+    Private ReadOnly _messages As New List(Of String)
+    Private ReadOnly _pdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
+
+    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return DirectCast(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Function PrintDocumentOf(ByVal main As MainForm) As PrintDocument
+        Return DirectCast(GetType(MainForm).GetProperty("printDocument", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), PrintDocument)
+    End Function
+
+    Private Shared Sub ClickMenu(ByVal main As MainForm, ByVal caption As String)
+        Dim file As ToolStripMenuItem = main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text = "&File")
+        file.DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text.Replace("&", "") = caption).PerformClick()
+    End Sub
+
+    Private Shared Sub SetStartAndNumber(ByVal parent As Control, ByVal start As Integer, ByVal number As Integer)
+        Find(Of UltraNumericEditor)(parent, "txtNumberOfCards").Value = number
+        Find(Of UltraNumericEditor)(parent, "txtStartCard").Value = start
+    End Sub
+
+    Private Shared Function StartAndNumber(ByVal parent As Control) As Integer()
+        Return {CInt(Find(Of UltraNumericEditor)(parent, "txtStartCard").Value), CInt(Find(Of UltraNumericEditor)(parent, "txtNumberOfCards").Value)}
+    End Function
+
+    Private Sub Answer(ByVal answerPrint As Action(Of Form))
+        For Each dialog As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If Not dialog.Visible OrElse Not dialog.Modal Then Continue For
+            If TypeOf dialog Is BuyNowDialog Then
+                Find(Of Button)(dialog, "cmdDone").PerformClick()
+            ElseIf TypeOf dialog Is StartupWizardDialog Then
+                Find(Of UltraComboEditor)(dialog, "cmbManufacturers").Value = "Avery"
+                Find(Of UltraComboEditor)(dialog, "cmbCardStocks").Value = "8371 - Ink Jet Business Cards, White"
+                Find(Of Button)(dialog, "cmdDone").PerformClick()
+            ElseIf TypeOf dialog Is BusinessCardVersion3.PrintDialog Then
+                answerPrint(dialog)
+                Find(Of Button)(dialog, "cmdDone").PerformClick()
+            ElseIf dialog.GetType().Name = "MessageBoxForm" Then
+                _messages.Add(dialog.Text)
+                dialog.Controls.OfType(Of Button)().First().PerformClick()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs body with the main window open (the wizard's new blank card), on an STA thread of its own.</summary>
+    Private Sub WithMainForm(ByVal answerPrint As Action(Of Form), ByVal body As Action(Of MainForm))
+        Dim failure As Exception = Nothing
+        Dim ui As New Thread(
+            Sub()
+                AddHandler Application.ThreadException, Sub(sender, e) failure = If(failure, e.Exception)
+                Try
+                    Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Templates"))
+                    TheXmlSettings.SaveSetting("BRITEREX Business Card Creator", "Application Settings", "showquickstart", "no")
+                    Using timer As New System.Windows.Forms.Timer With {.Interval = 100}
+                        AddHandler timer.Tick, Sub() Answer(answerPrint)
+                        timer.Start()
+                        Using main As New MainForm()
+                            main.Show()
+                            body(main)
+                        End Using
+                    End Using
+                Catch ex As Exception
+                    failure = If(failure, ex)
+                End Try
+            End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        Assert.True(ui.Join(60000), "the main window's dialogs were not answered")
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>For each sheet the preview made, which of its 10 slots hold ink.</summary>
+    Private Shared Function InkedSlots(ByVal pages As PreviewPageInfo()) As String()
+        Dim sheets As New List(Of String)
+        For Each page As PreviewPageInfo In pages
+            Dim sheet As Bitmap = DirectCast(page.Image, Bitmap)
+            ' Avery 8371: margins 0.75 in (left) and 0.5 in (top), cards 3.5 x 2 in, no gaps.
+            Const perInch As Single = 96 ' the preview's sheets are drawn at the screen's dpi
+            Dim slots As String = ""
+            For row As Integer = 0 To 4
+                For column As Integer = 0 To 1
+                    Dim left As Integer = CInt((0.75F + column * 3.5F + 0.2F) * perInch), top As Integer = CInt((0.5F + row * 2.0F + 0.2F) * perInch)
+                    Dim inked As Boolean = False
+                    For x As Integer = left To left + CInt(3.1F * perInch)
+                        For y As Integer = top To top + CInt(1.6F * perInch) Step 2
+                            If sheet.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Then inked = True
+                        Next
+                        If inked Then Exit For
+                    Next
+                    slots &= If(inked, "X", ".")
+                Next
+            Next
+            sheets.Add(slots)
+        Next
+        Return sheets.ToArray()
+    End Function
+
+    <Fact>
+    Public Sub PrintPageDrawsFromTheStartCardOnOverAsManySheetsAsNeeded()
+        WithMainForm(Nothing,
+                     Sub(main)
+                         SetStartAndNumber(main, 3, 12)
+                         ' As the Preview tab does before it shows the sheets: a 96 dpi card, the slot count from 0.
+                         GetType(MainForm).GetMethod("RefreshPrintPreview", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing)
+                         Dim controller As New PreviewPrintController()
+                         Dim document As PrintDocument = PrintDocumentOf(main)
+                         document.PrintController = controller
+                         document.Print()
+                         Dim pages As PreviewPageInfo() = controller.GetPreviewPageInfo()
+                         Assert.Equal({"..XXXXXXXX", "XXXX......"}, InkedSlots(pages))
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheOutlineTestPageIsOneSheetFromTheStartCardAndKeepsStartAndNumber()
+        WithMainForm(Sub(dlg)
+                         SetStartAndNumber(dlg, 3, 1)
+                         Find(Of UltraComboEditor)(dlg, "cmbInstalledPrinters").Text = "PDF"
+                     End Sub,
+                     Sub(main)
+                         SetStartAndNumber(main, 2, 12)
+                         Dim controller As New PreviewPrintController()
+                         PrintDocumentOf(main).PrintController = controller
+                         ClickMenu(main, "Print outline Test Page")
+                         Assert.Equal(1, controller.GetPreviewPageInfo().Length)
+                         Assert.Equal({2, 12}, StartAndNumber(main))
+                     End Sub)
+        Assert.Empty(_messages)
+    End Sub
+
+    <Fact>
+    Public Sub PrintWritesTheSheetsToThePdfPrinterAndRemembersIt()
+        Directory.CreateDirectory(_pdfFolder)
+        Dim before As String() = Directory.GetFiles(_pdfFolder, "*.pdf")
+        WithMainForm(Sub(dlg)
+                         Find(Of UltraComboEditor)(dlg, "cmbInstalledPrinters").Text = "PDF"
+                         SetStartAndNumber(dlg, 3, 12)
+                     End Sub,
+                     Sub(main) ClickMenu(main, "Print"))
+        Assert.Equal({"EVALUTATION VERSION - Business Cards will be watermarked."}, _messages)
+        Assert.Equal("PDF", TheXmlSettings.GetSetting("BRITEREX Business Card Creator", "Application Settings", "defaultprinter", ""))
+        ' cups-pdf writes the job into ~/PDF within a few seconds: two sheets.
+        Dim pdf As String = Nothing
+        For i As Integer = 1 To 300
+            pdf = Directory.GetFiles(_pdfFolder, "*.pdf").Except(before).FirstOrDefault()
+            If pdf IsNot Nothing Then Exit For
+            Thread.Sleep(100)
+        Next
+        Assert.NotNull(pdf)
+        Thread.Sleep(500)
+        Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(File.ReadAllText(pdf), "/Type\s*/Page\b").Count)
+    End Sub
+
+    <Fact>
+    Public Sub NoPrinterOrOneNotInTheListGivesTheProgramsMessages()
+        Dim typed As String = ""
+        WithMainForm(Sub(dlg) Find(Of UltraComboEditor)(dlg, "cmbInstalledPrinters").Text = typed,
+                     Sub(main)
+                         Find(Of UltraTabControl)(main, "tbMain").Tabs("Preview").Selected = True
+                         Dim printers As UltraComboEditor = Find(Of UltraComboEditor)(main, "cmbInstalledPrinters")
+                         For Each typed In {"", "No Such Printer"}
+                             printers.Text = typed
+                             Find(Of Button)(main, "cmdPrint").PerformClick()
+                         Next
+                         ClickMenu(main, "Print")
+                         ClickMenu(main, "Print outline Test Page")
+                     End Sub)
+        Dim evaluation As String = "EVALUTATION VERSION - Business Cards will be watermarked."
+        Assert.Equal({evaluation, "Select a printer", evaluation, "Select a printer from list", evaluation, "Select a printer from list", "Invalid printer chosen"}, _messages)
+    End Sub
+
+End Class
