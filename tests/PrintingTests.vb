@@ -155,7 +155,12 @@ Public Class PrintingTests
                          Find(Of UltraComboEditor)(dlg, "cmbInstalledPrinters").Text = "PDF"
                          SetStartAndNumber(dlg, 3, 12)
                      End Sub,
-                     Sub(main) ClickMenu(main, "Print"))
+                     Sub(main)
+                         ' The sheets are looked at on the Preview tab first.
+                         Find(Of UltraTabControl)(main, "tbMain").Tabs("Preview").Selected = True
+                         main.Refresh()
+                         ClickMenu(main, "Print")
+                     End Sub)
         Assert.Equal({"EVALUTATION VERSION - Business Cards will be watermarked."}, _messages)
         Assert.Equal("PDF", TheXmlSettings.GetSetting("BRITEREX Business Card Creator", "Application Settings", "defaultprinter", ""))
         ' cups-pdf writes the job into ~/PDF within a few seconds: two sheets.

@@ -59,6 +59,17 @@ Namespace Infragistics.Win.Printing
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
+
+        ''' <summary>
+        ''' Mono's preview makes its pages while painting and leaves its own print controller on the
+        ''' document, so a later Print would go into the preview; the document gets its controller back.
+        ''' </summary>
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            Dim document As System.Drawing.Printing.PrintDocument = Me.Document
+            Dim controller As System.Drawing.Printing.PrintController = If(document Is Nothing, Nothing, document.PrintController)
+            MyBase.OnPaint(e)
+            If document IsNot Nothing Then document.PrintController = controller
+        End Sub
     End Class
 
     Public Class UltraPrintPreviewDialog
