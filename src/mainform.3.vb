@@ -58,14 +58,14 @@ Partial Public Class MainForm
 
         'Determine which papersize is letter and a4 and keep a copy of it
         Dim thePaperSize As PaperSize
-        ' Every paper size whose name contains "letter" or "a4" (case-insensitive) matches,
-        ' and the last match in the printer's list wins. If nothing matches, the field stays
-        ' Nothing.
+        ' Every paper size whose name contains "letter" or starts with "a4" (case-insensitive)
+        ' matches (not "RA4" or "SRA4"), and the last match in the printer's list wins. If nothing
+        ' matches, the field stays Nothing.
         For Each thePaperSize In printDocument.PrinterSettings.PaperSizes
             If thePaperSize.PaperName.ToLower.IndexOf("letter") >= 0 Then
                 letterPaperSize = thePaperSize
             End If
-            If thePaperSize.PaperName.ToLower.IndexOf("a4") >= 0 Then
+            If thePaperSize.PaperName.ToLower.IndexOf("a4") = 0 Then
                 A4PAperSize = thePaperSize
             End If
         Next

@@ -41,14 +41,14 @@ Public Class PrintingTests
         Return {CInt(Find(Of UltraNumericEditor)(parent, "txtStartCard").Value), CInt(Find(Of UltraNumericEditor)(parent, "txtNumberOfCards").Value)}
     End Function
 
-    Private Sub Answer(ByVal answerPrint As Action(Of Form))
+    Private Sub Answer(ByVal answerPrint As Action(Of Form), ByVal stock As String())
         For Each dialog As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             If Not dialog.Visible OrElse Not dialog.Modal Then Continue For
             If TypeOf dialog Is BuyNowDialog Then
                 Find(Of Button)(dialog, "cmdDone").PerformClick()
             ElseIf TypeOf dialog Is StartupWizardDialog Then
-                Find(Of UltraComboEditor)(dialog, "cmbManufacturers").Value = "Avery"
-                Find(Of UltraComboEditor)(dialog, "cmbCardStocks").Value = "8371 - Ink Jet Business Cards, White"
+                Find(Of UltraComboEditor)(dialog, "cmbManufacturers").Value = stock(0)
+                Find(Of UltraComboEditor)(dialog, "cmbCardStocks").Value = stock(1)
                 Find(Of Button)(dialog, "cmdDone").PerformClick()
             ElseIf TypeOf dialog Is BusinessCardVersion3.PrintDialog Then
                 answerPrint(dialog)
@@ -61,7 +61,8 @@ Public Class PrintingTests
     End Sub
 
     ''' <summary>Runs body with the main window open (the wizard's new blank card), on an STA thread of its own.</summary>
-    Private Sub WithMainForm(ByVal answerPrint As Action(Of Form), ByVal body As Action(Of MainForm))
+    Private Sub WithMainForm(ByVal answerPrint As Action(Of Form), ByVal body As Action(Of MainForm), ParamArray stock As String())
+        If stock.Length = 0 Then stock = {"Avery", "8371 - Ink Jet Business Cards, White"}
         Dim failure As Exception = Nothing
         Dim ui As New Thread(
             Sub()
@@ -70,7 +71,7 @@ Public Class PrintingTests
                     Directory.CreateDirectory(Path.Combine(Application.StartupPath, "Templates"))
                     TheXmlSettings.SaveSetting("BRITEREX Business Card Creator", "Application Settings", "showquickstart", "no")
                     Using timer As New System.Windows.Forms.Timer With {.Interval = 100}
-                        AddHandler timer.Tick, Sub() Answer(answerPrint)
+                        AddHandler timer.Tick, Sub() Answer(answerPrint, stock)
                         timer.Start()
                         Using main As New MainForm()
                             main.Show()
@@ -87,6 +88,15 @@ Public Class PrintingTests
         Assert.True(ui.Join(60000), "the main window's dialogs were not answered")
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
+
+    ''' <summary>The sheets of MainForm's print document on a preview controller, from a 96 dpi card and slot 0, as the Preview tab makes them.</summary>
+    Private Shared Function PreviewPages(ByVal main As MainForm) As PreviewPageInfo()
+        GetType(MainForm).GetMethod("RefreshPrintPreview", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing)
+        Dim controller As New PreviewPrintController()
+        PrintDocumentOf(main).PrintController = controller
+        PrintDocumentOf(main).Print()
+        Return controller.GetPreviewPageInfo()
+    End Function
 
     ''' <summary>For each sheet the preview made, which of its 10 slots hold ink.</summary>
     Private Shared Function InkedSlots(ByVal pages As PreviewPageInfo()) As String()
@@ -119,15 +129,19 @@ Public Class PrintingTests
         WithMainForm(Nothing,
                      Sub(main)
                          SetStartAndNumber(main, 3, 12)
-                         ' As the Preview tab does before it shows the sheets: a 96 dpi card, the slot count from 0.
-                         GetType(MainForm).GetMethod("RefreshPrintPreview", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, Nothing)
-                         Dim controller As New PreviewPrintController()
-                         Dim document As PrintDocument = PrintDocumentOf(main)
-                         document.PrintController = controller
-                         document.Print()
-                         Dim pages As PreviewPageInfo() = controller.GetPreviewPageInfo()
-                         Assert.Equal({"..XXXXXXXX", "XXXX......"}, InkedSlots(pages))
+                         Assert.Equal({"..XXXXXXXX", "XXXX......"}, InkedSlots(PreviewPages(main)))
                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheSheetIsTheLayoutsPaper()
+        For Each stock As String() In {({"Avery", "8371 - Ink Jet Business Cards, White", "US Letter"}), ({"Sigel", "DP839 - Visitenkarten, glatte Kanten", "A4"})}
+            WithMainForm(Nothing,
+                         Sub(main)
+                             AddHandler PrintDocumentOf(main).PrintPage, Sub(sender, e) Assert.Equal(stock(2), e.PageSettings.PaperSize.PaperName)
+                             PreviewPages(main)
+                         End Sub, stock(0), stock(1))
+        Next
     End Sub
 
     <Fact>
