@@ -226,9 +226,9 @@ Public Class PageLayout
     End Function
 
     ''' <summary>
-    ''' Swaps each width value with its height value: card size, margins and spacing. A 3.5 x 2 card
-    ''' becomes 2 x 3.5, and calling this twice restores the layout. Orientation, PaperWidth and
-    ''' PaperHeight are left unchanged.
+    ''' Swaps each width value with its height value: card size, margins, spacing and the cards across
+    ''' and down. A 3.5 x 2 card becomes 2 x 3.5, and calling this twice restores the layout.
+    ''' Orientation, PaperWidth and PaperHeight are left unchanged.
     ''' </summary>
     Public Sub SetLandscapeValues()
         Dim temp As Single
@@ -244,6 +244,10 @@ Public Class PageLayout
         temp = HorizontalSpacing
         HorizontalSpacing = VerticalSpacing
         VerticalSpacing = temp
+
+        temp = NumberAcross
+        NumberAcross = NumberDown
+        NumberDown = temp
 
     End Sub
 

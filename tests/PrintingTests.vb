@@ -49,6 +49,7 @@ Public Class PrintingTests
             ElseIf TypeOf dialog Is StartupWizardDialog Then
                 Find(Of UltraComboEditor)(dialog, "cmbManufacturers").Value = stock(0)
                 Find(Of UltraComboEditor)(dialog, "cmbCardStocks").Value = stock(1)
+                If stock.Length > 2 Then Find(Of UltraOptionSet)(dialog, "ostOrientation").CheckedIndex = 1
                 Find(Of Button)(dialog, "cmdDone").PerformClick()
             ElseIf TypeOf dialog Is BusinessCardVersion3.PrintDialog Then
                 answerPrint(dialog)
@@ -99,19 +100,20 @@ Public Class PrintingTests
     End Function
 
     ''' <summary>For each sheet the preview made, which of its 10 slots hold ink.</summary>
-    Private Shared Function InkedSlots(ByVal pages As PreviewPageInfo()) As String()
+    Private Shared Function InkedSlots(ByVal pages As PreviewPageInfo(), Optional ByVal landscape As Boolean = False) As String()
         Dim sheets As New List(Of String)
         For Each page As PreviewPageInfo In pages
             Dim sheet As Bitmap = DirectCast(page.Image, Bitmap)
-            ' Avery 8371: margins 0.75 in (left) and 0.5 in (top), cards 3.5 x 2 in, no gaps.
+            ' Avery 8371: margins 0.75 in (left) and 0.5 in (top), cards 3.5 x 2 in, no gaps; turned for landscape.
             Const perInch As Single = 96 ' the preview's sheets are drawn at the screen's dpi
+            Dim across As Integer = If(landscape, 5, 2), margin As SizeF = If(landscape, New SizeF(0.5F, 0.75F), New SizeF(0.75F, 0.5F)), card As SizeF = If(landscape, New SizeF(2, 3.5F), New SizeF(3.5F, 2))
             Dim slots As String = ""
-            For row As Integer = 0 To 4
-                For column As Integer = 0 To 1
-                    Dim left As Integer = CInt((0.75F + column * 3.5F + 0.2F) * perInch), top As Integer = CInt((0.5F + row * 2.0F + 0.2F) * perInch)
+            For row As Integer = 0 To 10 \ across - 1
+                For column As Integer = 0 To across - 1
+                    Dim left As Integer = CInt((margin.Width + column * card.Width + 0.2F) * perInch), top As Integer = CInt((margin.Height + row * card.Height + 0.2F) * perInch)
                     Dim inked As Boolean = False
-                    For x As Integer = left To left + CInt(3.1F * perInch)
-                        For y As Integer = top To top + CInt(1.6F * perInch) Step 2
+                    For x As Integer = left To Math.Min(left + CInt((card.Width - 0.4F) * perInch), sheet.Width - 1)
+                        For y As Integer = top To Math.Min(top + CInt((card.Height - 0.4F) * perInch), sheet.Height - 1) Step 2
                             If sheet.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Then inked = True
                         Next
                         If inked Then Exit For
@@ -131,6 +133,16 @@ Public Class PrintingTests
                          SetStartAndNumber(main, 3, 12)
                          Assert.Equal({"..XXXXXXXX", "XXXX......"}, InkedSlots(PreviewPages(main)))
                      End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ALandscapeSheetHoldsItsCardsTurned()
+        WithMainForm(Nothing,
+                     Sub(main)
+                         AddHandler PrintDocumentOf(main).PrintPage, Sub(sender, e) Assert.True(e.PageSettings.Landscape)
+                         Dim pages As PreviewPageInfo() = PreviewPages(main)
+                         Assert.Equal({"XXXXXXXXXX"}, InkedSlots(pages, True))
+                     End Sub, "Avery", "8371 - Ink Jet Business Cards, White", "Vertical")
     End Sub
 
     <Fact>

@@ -18,10 +18,17 @@ Namespace Infragistics.Win.Printing
         ''' <summary>
         ''' Mono makes the printer's sheet from DefaultPageSettings before the first page and does not
         ''' resize it for the paper and orientation that QueryPageSettings gives; they are asked first here.
+        ''' A landscape sheet is given as the paper turned: Mono would send it to CUPS marked landscape,
+        ''' and CUPS then turns the second and later pages once more.
         ''' </summary>
         Protected Overrides Sub OnBeginPrint(ByVal e As System.Drawing.Printing.PrintEventArgs)
             MyBase.OnBeginPrint(e)
-            OnQueryPageSettings(New System.Drawing.Printing.QueryPageSettingsEventArgs(DefaultPageSettings))
+            Dim page As System.Drawing.Printing.PageSettings = DirectCast(DefaultPageSettings.Clone(), System.Drawing.Printing.PageSettings)
+            OnQueryPageSettings(New System.Drawing.Printing.QueryPageSettingsEventArgs(page))
+            Dim paper As System.Drawing.Printing.PaperSize = page.PaperSize
+            If page.Landscape Then paper = New System.Drawing.Printing.PaperSize(paper.PaperName, paper.Height, paper.Width)
+            DefaultPageSettings.PaperSize = paper
+            DefaultPageSettings.Landscape = False
         End Sub
     End Class
 
