@@ -139,8 +139,8 @@ Public Class PrintingTests
     Public Sub ALandscapeSheetHoldsItsCardsTurned()
         WithMainForm(Nothing,
                      Sub(main)
-                         AddHandler PrintDocumentOf(main).PrintPage, Sub(sender, e) Assert.True(e.PageSettings.Landscape)
                          Dim pages As PreviewPageInfo() = PreviewPages(main)
+                         Assert.Equal(New Size(1100, 850), pages(0).PhysicalSize)
                          Assert.Equal({"XXXXXXXXXX"}, InkedSlots(pages, True))
                      End Sub, "Avery", "8371 - Ink Jet Business Cards, White", "Vertical")
     End Sub

@@ -16,19 +16,27 @@ Namespace Infragistics.Win.Printing
         End Sub
 
         ''' <summary>
+        ''' Mono's sheets (printed and previewed) take their size from the paper alone, and CUPS turns the
+        ''' later pages of a job marked landscape once more: a landscape page is given as the paper turned.
+        ''' </summary>
+        Protected Overrides Sub OnQueryPageSettings(ByVal e As System.Drawing.Printing.QueryPageSettingsEventArgs)
+            MyBase.OnQueryPageSettings(e)
+            If e.PageSettings.Landscape Then
+                e.PageSettings.PaperSize = New System.Drawing.Printing.PaperSize(e.PageSettings.PaperSize.PaperName, e.PageSettings.PaperSize.Height, e.PageSettings.PaperSize.Width)
+                e.PageSettings.Landscape = False
+            End If
+        End Sub
+
+        ''' <summary>
         ''' Mono makes the printer's sheet from DefaultPageSettings before the first page and does not
-        ''' resize it for the paper and orientation that QueryPageSettings gives; they are asked first here.
-        ''' A landscape sheet is given as the paper turned: Mono would send it to CUPS marked landscape,
-        ''' and CUPS then turns the second and later pages once more.
+        ''' resize it for the page settings that QueryPageSettings gives; they are asked first here.
         ''' </summary>
         Protected Overrides Sub OnBeginPrint(ByVal e As System.Drawing.Printing.PrintEventArgs)
             MyBase.OnBeginPrint(e)
             Dim page As System.Drawing.Printing.PageSettings = DirectCast(DefaultPageSettings.Clone(), System.Drawing.Printing.PageSettings)
             OnQueryPageSettings(New System.Drawing.Printing.QueryPageSettingsEventArgs(page))
-            Dim paper As System.Drawing.Printing.PaperSize = page.PaperSize
-            If page.Landscape Then paper = New System.Drawing.Printing.PaperSize(paper.PaperName, paper.Height, paper.Width)
-            DefaultPageSettings.PaperSize = paper
-            DefaultPageSettings.Landscape = False
+            DefaultPageSettings.PaperSize = page.PaperSize
+            DefaultPageSettings.Landscape = page.Landscape
         End Sub
     End Class
 
