@@ -112,8 +112,8 @@ Public Class PrintingTests
                 For column As Integer = 0 To across - 1
                     Dim left As Integer = CInt((margin.Width + column * card.Width + 0.2F) * perInch), top As Integer = CInt((margin.Height + row * card.Height + 0.2F) * perInch)
                     Dim inked As Boolean = False
-                    For x As Integer = left To Math.Min(left + CInt((card.Width - 0.4F) * perInch), sheet.Width - 1)
-                        For y As Integer = top To Math.Min(top + CInt((card.Height - 0.4F) * perInch), sheet.Height - 1) Step 2
+                    For x As Integer = left To left + CInt((card.Width - 0.4F) * perInch)
+                        For y As Integer = top To top + CInt((card.Height - 0.4F) * perInch) Step 2
                             If sheet.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Then inked = True
                         Next
                         If inked Then Exit For
