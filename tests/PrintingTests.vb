@@ -99,31 +99,26 @@ Public Class PrintingTests
         Return controller.GetPreviewPageInfo()
     End Function
 
-    ''' <summary>For each sheet the preview made, which of its 10 slots hold ink.</summary>
-    Private Shared Function InkedSlots(ByVal pages As PreviewPageInfo(), Optional ByVal landscape As Boolean = False) As String()
-        Dim sheets As New List(Of String)
-        For Each page As PreviewPageInfo In pages
-            Dim sheet As Bitmap = DirectCast(page.Image, Bitmap)
-            ' Avery 8371: margins 0.75 in (left) and 0.5 in (top), cards 3.5 x 2 in, no gaps; turned for landscape.
-            Const perInch As Single = 96 ' the preview's sheets are drawn at the screen's dpi
-            Dim across As Integer = If(landscape, 5, 2), margin As SizeF = If(landscape, New SizeF(0.5F, 0.75F), New SizeF(0.75F, 0.5F)), card As SizeF = If(landscape, New SizeF(2, 3.5F), New SizeF(3.5F, 2))
-            Dim slots As String = ""
-            For row As Integer = 0 To 10 \ across - 1
-                For column As Integer = 0 To across - 1
-                    Dim left As Integer = CInt((margin.Width + column * card.Width + 0.2F) * perInch), top As Integer = CInt((margin.Height + row * card.Height + 0.2F) * perInch)
-                    Dim inked As Boolean = False
-                    For x As Integer = left To left + CInt((card.Width - 0.4F) * perInch)
-                        For y As Integer = top To top + CInt((card.Height - 0.4F) * perInch) Step 2
-                            If sheet.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Then inked = True
-                        Next
-                        If inked Then Exit For
-                    Next
-                    slots &= If(inked, "X", ".")
-                Next
+    ''' <summary>Whether the sheet has ink in the area, in inches (the paper's size is in hundredths of an inch).</summary>
+    Private Shared Function Inked(ByVal page As PreviewPageInfo, ByVal area As RectangleF) As Boolean
+        Dim sheet As Bitmap = DirectCast(page.Image, Bitmap)
+        Dim perInch As Single = sheet.Width / page.PhysicalSize.Width * 100
+        For x As Integer = CInt(area.Left * perInch) To CInt(area.Right * perInch)
+            For y As Integer = CInt(area.Top * perInch) To CInt(area.Bottom * perInch) Step 2
+                If sheet.GetPixel(x, y).ToArgb() <> Color.White.ToArgb() Then Return True
             Next
-            sheets.Add(slots)
         Next
-        Return sheets.ToArray()
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' For each sheet, which of the 10 slots of Avery 8371 hold ink: margins 0.75 in (left) and 0.5 in
+    ''' (top), cards 3.5 x 2 in, no gaps; all turned for landscape.
+    ''' </summary>
+    Private Shared Function InkedSlots(ByVal pages As PreviewPageInfo(), Optional ByVal landscape As Boolean = False) As String()
+        Dim across As Integer = If(landscape, 5, 2), margin As SizeF = If(landscape, New SizeF(0.5F, 0.75F), New SizeF(0.75F, 0.5F)), card As SizeF = If(landscape, New SizeF(2, 3.5F), New SizeF(3.5F, 2))
+        Return pages.Select(Function(page) String.Concat(Enumerable.Range(0, 10).Select(
+            Function(slot) If(Inked(page, New RectangleF(margin.Width + (slot Mod across) * card.Width + 0.2F, margin.Height + (slot \ across) * card.Height + 0.2F, card.Width - 0.4F, card.Height - 0.4F)), "X", ".")))).ToArray()
     End Function
 
     <Fact>
@@ -131,7 +126,10 @@ Public Class PrintingTests
         WithMainForm(Nothing,
                      Sub(main)
                          SetStartAndNumber(main, 3, 12)
-                         Assert.Equal({"..XXXXXXXX", "XXXX......"}, InkedSlots(PreviewPages(main)))
+                         Dim pages As PreviewPageInfo() = PreviewPages(main)
+                         Assert.Equal({"..XXXXXXXX", "XXXX......"}, InkedSlots(pages))
+                         ' The cards reach the layout's right edge, 0.75 + 2 x 3.5 in, as on the printed sheet.
+                         Assert.True(Inked(pages(0), New RectangleF(7.7F, 5.5F, 0.04F, 0.1F)))
                      End Sub)
     End Sub
 

@@ -28,6 +28,15 @@ Namespace Infragistics.Win.Printing
         End Sub
 
         ''' <summary>
+        ''' Mono's preview draws a page at the screen's dpi into a bitmap as many pixels wide as the paper is
+        ''' hundredths of an inch; the page is scaled to fill it, as the printed sheet is filled.
+        ''' </summary>
+        Protected Overrides Sub OnPrintPage(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+            If PrintController IsNot Nothing AndAlso PrintController.IsPreview Then e.Graphics.ScaleTransform(100.0F / e.Graphics.DpiX, 100.0F / e.Graphics.DpiY)
+            MyBase.OnPrintPage(e)
+        End Sub
+
+        ''' <summary>
         ''' Mono makes the printer's sheet from DefaultPageSettings before the first page and does not
         ''' resize it for the page settings that QueryPageSettings gives; they are asked first here.
         ''' </summary>
