@@ -14,6 +14,39 @@ Namespace Infragistics.Win.Printing
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
         End Sub
+
+        ''' <summary>
+        ''' Mono's sheets (printed and previewed) take their size from the paper alone, and CUPS turns the
+        ''' later pages of a job marked landscape once more: a landscape page is given as the paper turned.
+        ''' </summary>
+        Protected Overrides Sub OnQueryPageSettings(ByVal e As System.Drawing.Printing.QueryPageSettingsEventArgs)
+            MyBase.OnQueryPageSettings(e)
+            If e.PageSettings.Landscape Then
+                e.PageSettings.PaperSize = New System.Drawing.Printing.PaperSize(e.PageSettings.PaperSize.PaperName, e.PageSettings.PaperSize.Height, e.PageSettings.PaperSize.Width)
+                e.PageSettings.Landscape = False
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' Mono's preview draws a page at the screen's dpi into a bitmap as many pixels wide as the paper is
+        ''' hundredths of an inch; the page is scaled to fill it, as the printed sheet is filled.
+        ''' </summary>
+        Protected Overrides Sub OnPrintPage(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+            If PrintController IsNot Nothing AndAlso PrintController.IsPreview Then e.Graphics.ScaleTransform(100.0F / e.Graphics.DpiX, 100.0F / e.Graphics.DpiY)
+            MyBase.OnPrintPage(e)
+        End Sub
+
+        ''' <summary>
+        ''' Mono makes the printer's sheet from DefaultPageSettings before the first page and does not
+        ''' resize it for the page settings that QueryPageSettings gives; they are asked first here.
+        ''' </summary>
+        Protected Overrides Sub OnBeginPrint(ByVal e As System.Drawing.Printing.PrintEventArgs)
+            MyBase.OnBeginPrint(e)
+            Dim page As System.Drawing.Printing.PageSettings = DirectCast(DefaultPageSettings.Clone(), System.Drawing.Printing.PageSettings)
+            OnQueryPageSettings(New System.Drawing.Printing.QueryPageSettingsEventArgs(page))
+            DefaultPageSettings.PaperSize = page.PaperSize
+            DefaultPageSettings.Landscape = page.Landscape
+        End Sub
     End Class
 
     Public Class PreviewSettings
@@ -49,6 +82,17 @@ Namespace Infragistics.Win.Printing
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
+        ''' <summary>
+        ''' Mono's preview makes its pages while painting and leaves its own print controller on the
+        ''' document, so a later Print would go into the preview; the document gets its controller back.
+        ''' </summary>
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            Dim document As System.Drawing.Printing.PrintDocument = Me.Document
+            Dim controller As System.Drawing.Printing.PrintController = If(document Is Nothing, Nothing, document.PrintController)
+            MyBase.OnPaint(e)
+            If document IsNot Nothing Then document.PrintController = controller
         End Sub
     End Class
 
