@@ -230,6 +230,8 @@ Public Class BusinessCardDesigner
 		Me.SetGridVisibility(showGrid)
 		Me.SetHighQuality(highQuality)
 		Me.SetSnapToGrid(snapToGrid)
+		Me.chkHighQuality.Checked = highQuality
+		Me.chkSnapToGrid.Checked = snapToGrid
 	End Sub
 
 #Region " Zoom Functions "
@@ -337,6 +339,7 @@ Public Class BusinessCardDesigner
 	End Sub
 
 	Public Sub CreateNewBusinessCard()
+		Me.LoadBusinessCardDesignerSettings()
 		Me.businessCardDiagram.Model.Clear()
 		Me.businessCardDiagram.Refresh()
 

@@ -40,7 +40,7 @@ Public Class DesignerTests
         Next
     End Sub
 
-    Private Shared Function NonWhitePixels(ByVal bmp As Bitmap) As Integer
+    Friend Shared Function NonWhitePixels(ByVal bmp As Bitmap) As Integer
         Dim count As Integer = 0
         For x As Integer = 0 To bmp.Width - 1 Step 2
             For y As Integer = 0 To bmp.Height - 1 Step 2
@@ -232,6 +232,74 @@ Public Class DesignerTests
             designer.AlignBottoms()
             Assert.Equal(10.0F, third.Location.Y)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ZOrderFlipRotateAndArrowKeysActOnTheSelection()
+        Using form As New Form()
+            Dim designer As BusinessCardDesigner = NewDesigner(form)
+            Dim first = AddRectangle(designer, 10, 10, 40, 20)
+            Dim second = AddRectangle(designer, 20, 20, 40, 20)
+            ' A red corner like this: ┐ (60 x 20).
+            Dim corner = AddNode(designer, New PolyLine(New PointF() {New PointF(100, 60), New PointF(160, 60), New PointF(160, 80)}))
+            corner.LineStyle.LineColor = Color.Red
+            corner.LineStyle.LineWidth = 3
+            Dim nodes As NodeCollection = DiagramOf(designer).Model.Nodes
+            SelectOnly(designer, corner)
+            designer.DoSendToBack()
+            Assert.Equal(New INode() {corner, first, second}, nodes.Cast(Of INode)().ToArray())
+            SelectOnly(designer, first)
+            designer.DoBringToFront()
+            Assert.Equal(New INode() {corner, second, first}, nodes.Cast(Of INode)().ToArray())
+
+            Dim red = Function(x As Integer, y As Integer)
+                          Using card As Bitmap = designer.CardAsBitmap(96, False)
+                              Return card.GetPixel(x, y).G < 100
+                          End Using
+                      End Function
+            SelectOnly(designer, corner)
+            designer.FlipHorizontal()
+            Assert.True(red(100, 70) AndAlso Not red(160, 70), "flipped left to right: ┌")
+            designer.RotateRight()
+            Assert.Equal(New RectangleF(120, 40, 20, 60), New RectangleF(corner.Location, New SizeF(corner.Width, corner.Height)))
+            Assert.True(red(140, 70) AndAlso Not red(120, 70), "turned clockwise: ┐")
+
+            ' The Right arrow key as the message loop hands it to the focused diagram.
+            SelectOnly(designer, second)
+            Dim key As Message = Message.Create(DiagramOf(designer).Handle, &H100, New IntPtr(Keys.Right), IntPtr.Zero)
+            DiagramOf(designer).PreProcessMessage(key)
+            Assert.Equal(New PointF(21, 20), second.Location)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheDesignerBarsOptionsAreSavedAndANewDesignerStartsWithThem()
+        Const APP As String = "BRITEREX Business Card Creator", SECTION As String = "Application Settings"
+        Dim changed = {("rulers", True), ("grid", False), ("highquality", False), ("snaptogrid", False)}
+        Try
+            Using form As New Form(), later As New Form()
+                Dim designer As BusinessCardDesigner = NewDesigner(form)
+                Dim bar As Func(Of String, Control) = Function(name) designer.Controls.Find(name, True)(0)
+                DirectCast(bar("cmdShowRulers"), Button).PerformClick()
+                DirectCast(bar("cmdShowGrid"), Button).PerformClick()
+                DirectCast(bar("chkHighQuality"), CheckBox).Checked = False
+                DirectCast(bar("chkSnapToGrid"), CheckBox).Checked = False
+                Dim saved As New XMLSettings(True)
+                Assert.Equal(changed.Select(Function(c) c.Item2.ToString()), changed.Select(Function(c) CStr(saved.GetSetting(APP, SECTION, c.Item1, ""))))
+
+                designer = NewDesigner(later)
+                Dim view As DiagramView = DiagramOf(designer).View
+                Assert.True(view.VerticalRuler.Visible AndAlso view.HorizontalRuler.Visible)
+                Assert.False(view.Grid.Visible)
+                Assert.Equal(Drawing2D.SmoothingMode.None, DiagramOf(designer).Model.RenderingStyle.SmoothingMode)
+                Assert.False(view.Grid.SnapToGrid)
+                Assert.False(DirectCast(bar("chkHighQuality"), CheckBox).Checked OrElse DirectCast(bar("chkSnapToGrid"), CheckBox).Checked)
+            End Using
+        Finally
+            For Each c In changed
+                TheXmlSettings.SaveSetting(APP, SECTION, c.Item1, Not c.Item2)
+            Next
+        End Try
     End Sub
 
 End Class

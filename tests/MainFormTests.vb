@@ -1,4 +1,7 @@
+Imports System.Drawing
+Imports System.Drawing.Imaging
 Imports System.Linq
+Imports System.Reflection
 Imports System.Threading
 Imports System.Windows.Forms
 Imports BusinessCardVersion3
@@ -44,6 +47,12 @@ Public Class MainFormTests
         Return item
     End Function
 
+    ''' <summary>Answers a file dialog: the name goes into its combo, then Save or Open.</summary>
+    Private Shared Sub ChooseFile(ByVal dialog As Form, ByVal file As String)
+        All(Of ComboBox)(dialog).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+        Press(dialog, If(Has(dialog, "Save"), "Save", "Open"))
+    End Sub
+
     Private Shared Function Designer(ByVal form As MainForm) As BusinessCardDesigner
         Return Find(Of BusinessCardDesigner)(form, "BusinessCardDesigner")
     End Function
@@ -69,7 +78,8 @@ Public Class MainFormTests
                 AddHandler form.Shown, Sub() shown = True
                 AddHandler answers.Tick,
                     Sub()
-                        Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot form AndAlso f.Visible)
+                        ' The last one shown: a dialog's own file dialog comes after it.
+                        Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f IsNot form AndAlso f.Visible)
                         If dialog Is Nothing Then Return
                         Try
                             If TypeOf dialog Is StartupWizardDialog Then
@@ -88,7 +98,8 @@ Public Class MainFormTests
                     End Sub
                 AddHandler starter.Tick,
                     Sub()
-                        If Not shown OrElse Application.OpenForms.Count > 1 Then Return
+                        ' Forms of earlier tests (Mono's hidden printing dialogs) stay in OpenForms: only shown ones count.
+                        If Not shown OrElse Application.OpenForms.Cast(Of Form)().Any(Function(f) f IsNot form AndAlso f.Visible) Then Return
                         starter.Stop()
                         Try
                             test(form)
@@ -119,9 +130,7 @@ Public Class MainFormTests
         RunMainForm(
             Sub(dialog)
                 If dialog.Text = "Save Changes" Then asked.Add(dialog.Text) : Press(dialog, "Yes") : Return
-                ' A file dialog: the name goes into its combo, then Save or Open.
-                All(Of ComboBox)(dialog).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                Press(dialog, If(Has(dialog, "Save"), "Save", "Open"))
+                ChooseFile(dialog, file)
             End Sub,
             Sub(form)
                 MenuItem(form, "File", "New").PerformClick()
@@ -207,6 +216,63 @@ Public Class MainFormTests
                 Assert.Equal({"Quit without saving?"}, asked.ToArray())
                 Assert.True(form.Visible)
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsGraphicWritesTheCardInTheChosenFormatAndResolutionWithTheWatermark()
+        ' The option set's order (BMP, PNG, JPEG, TIFF, EMF). GDI+ has no EMF encoder: a bitmap saved as EMF is written as PNG (on Windows too).
+        Dim formats As ImageFormat() = {ImageFormat.Bmp, ImageFormat.Png, ImageFormat.Jpeg, ImageFormat.Tiff, ImageFormat.Png}
+        Dim index, dpi As Integer, file As String = "", chosen As Boolean
+        RunMainForm(
+            Sub(dialog)
+                If TypeOf dialog IsNot SaveAsGraphicDialog Then ChooseFile(dialog, file) : Return
+                If Find(Of Button)(dialog, "cmdDone").Enabled Then Press(dialog, "Done") : Return
+                If chosen Then Return
+                chosen = True
+                Find(Of UltraOptionSet)(dialog, "ostGraphicType").CheckedIndex = index
+                Find(Of UltraComboEditor)(dialog, "cmbResolutions").Text = CStr(dpi)
+                ' Its file dialog is answered on a later tick, so this one returns first.
+                Dim choose As Button = Find(Of Button)(dialog, "cmdChooseFilename")
+                dialog.BeginInvoke(New MethodInvoker(AddressOf choose.PerformClick))
+            End Sub,
+            Sub(form)
+                Dim layout As PageLayout = Designer(form).CurrentPageLayout
+                For index = 0 To formats.Length - 1
+                    dpi = If(index Mod 2 = 0, 96, 300)
+                    file = Path.Combine(Path.GetTempPath(), "card-graphic." & {"bmp", "png", "jpg", "tif", "emf"}(index))
+                    IO.File.Delete(file)
+                    chosen = False
+                    MenuItem(form, "File", "Save As Graphic").PerformClick()
+                    Using written As New Bitmap(file)
+                        Assert.Equal(formats(index), written.RawFormat)
+                        Assert.Equal(New Size(CInt(layout.CardWidth * dpi), CInt(layout.CardHeight * dpi)), written.Size)
+                        ' A blank card: whatever is not white is the watermark.
+                        Assert.InRange(DesignerTests.NonWhitePixels(written), written.Width * written.Height \ 400, written.Width * written.Height \ 8)
+                    End Using
+                    IO.File.Delete(file)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ThePictureToolPutsAPictureLargerThanTheCardShrunkAtItsCentre()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "picture-test.png")
+        Using picture As New Bitmap(600, 300)
+            picture.Save(file, ImageFormat.Png)
+        End Using
+        RunMainForm(
+            Sub(dialog) ChooseFile(dialog, file),
+            Sub(form)
+                ' The toolbox's Picture tool, as the main window handles its click.
+                GetType(MainForm).GetMethod("ObjectToolbox_ToolClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Nothing, New ToolboxControl.ToolClickEventArgs("BitmapTool")})
+                Dim model As Model = Diagram(form).Model
+                Dim picture As BitmapNode = Assert.IsType(Of BitmapNode)(model.Nodes.Cast(Of Object)().Single())
+                Assert.InRange(picture.Width, model.Width - 3, model.Width)
+                Assert.Equal(2.0, picture.Width / picture.Height, 3)
+                Assert.Equal(model.Width / 2, picture.Location.X + picture.Width / 2, 2)
+                Assert.Equal(model.Height / 2, picture.Location.Y + picture.Height / 2, 2)
+            End Sub)
+        IO.File.Delete(file)
     End Sub
 
 End Class
