@@ -14,6 +14,8 @@ server=$!
 trap 'kill $server 2>/dev/null' EXIT
 export http_proxy=http://127.0.0.1:$port
 export MONO_IOMAP=all
+# Mono's file dialogs open in the desktop folder the first time, and warn when it is missing.
+mkdir -p "$HOME/Desktop"
 export MONO_HELP_VIEWER="${MONO_HELP_VIEWER:-xchm}"
 exe=src/bin/Debug/net48/BusinessCardVersion3.exe
 if [ -n "${DISPLAY:-}" ]; then mono "$exe"; else xvfb-run -a mono "$exe"; fi

@@ -10,6 +10,10 @@ out=bin/Debug/net48
 log=$(mktemp)
 # The program keeps its settings per user (recent files, last profile): the tests get a folder of their own.
 export XDG_CONFIG_HOME=$(mktemp -d)
+# Mono's file dialogs open in the folder last used (~/.mono), else the desktop folder, and warn when that
+# is missing: the tests get a desktop folder of their own.
+mkdir "$XDG_CONFIG_HOME/Desktop"
+echo "XDG_DESKTOP_DIR=\"$XDG_CONFIG_HOME/Desktop\"" > "$XDG_CONFIG_HOME/user-dirs.dirs"
 status=0
 MONO_IOMAP=all xvfb-run -a mono $out/xunit.console.exe $out/BusinessCardVersion3.Tests.dll -noappdomain -parallel none | tee "$log" || status=$?
 awk '/Total: [0-9]+, Errors/ { gsub(",", ""); t=$3; e=$5; f=$7; s=$9; printf "%d passed, %d failed, %d skipped\n", t-e-f-s, e+f, s }' "$log"
