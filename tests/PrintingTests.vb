@@ -17,7 +17,8 @@ Imports Infragistics.Win.UltraWinTabControl
 Public Class PrintingTests
 
     Private ReadOnly _messages As New List(Of String)
-    Private ReadOnly _pdfFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
+    ' cups-pdf writes into PDF in the job owner's home as /etc/passwd gives it, whatever HOME says.
+    Private ReadOnly _pdfFolder As String = Path.Combine(File.ReadAllLines("/etc/passwd").Select(Function(l) l.Split(":"c)).First(Function(f) f(0) = Environment.UserName)(5), "PDF")
 
     Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return DirectCast(parent.Controls.Find(name, True)(0), T)
