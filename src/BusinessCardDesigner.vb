@@ -36,21 +36,18 @@ Public Class BusinessCardDesigner
 	End Property
 
 	Private _currentPageLayout As PageLayout
-	Private _appliedOrientation As PageLayout.OrientationValue
 	Public Property CurrentPageLayout() As PageLayout
 		Get
 			Return _currentPageLayout
 		End Get
 		Set(ByVal Value As PageLayout)
-			' *** The same layout set again (the wizard after opening a file) is turned only for a new orientation
-			If Value Is _currentPageLayout AndAlso Value IsNot Nothing AndAlso Value.Orientation = _appliedOrientation Then Exit Property
 			_currentPageLayout = Value
 			If Value Is Nothing Then
 				Exit Property
 			End If
-			_appliedOrientation = Value.Orientation
 
-			If _currentPageLayout.Orientation = PageLayout.OrientationValue.Landscape Then
+			' *** The layouts are shared: turn one only when its values are not yet as its orientation asks
+			If (_currentPageLayout.Orientation = PageLayout.OrientationValue.Landscape) <> _currentPageLayout.LandscapeValuesSet Then
 				_currentPageLayout.SetLandscapeValues()
 			End If
 

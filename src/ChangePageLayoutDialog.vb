@@ -98,6 +98,7 @@ Public Class ChangePageLayoutDialog
                 ' Index 0 is the item shown as "Horizontal", which ostOrientation_ValueChanged
                 ' maps to Portrait.
                 ostOrientation.CheckedIndex = 0  ' snap it to portrait whenever anything changes
+                _selectedPageLayout.Orientation = PageLayout.OrientationValue.Portrait  ' the layout too: an index already 0 raises no ValueChanged
                 cmdDone.Enabled = True
             End If
         End If
@@ -110,6 +111,7 @@ Public Class ChangePageLayoutDialog
         If _selectedPageLayout Is Nothing Then Return
         lblCustomDescription.Text = SelectedPageLayout.CompleteDescription()
         ostCustomOrientation.CheckedIndex = 0  ' snap it to portrait whenever anything changes
+        _selectedPageLayout.Orientation = PageLayout.OrientationValue.Portrait
         cmdDone.Enabled = True
     End Sub
 

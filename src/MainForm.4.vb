@@ -38,9 +38,8 @@ Partial Public Class MainForm
 
         If myDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             If myDialog.FileName = "" Then Exit Sub
-            BusinessCardDesigner.OpenBusinessCardFromFile(myDialog.FileName)
-
-            myRecentFileCollection.AddRecentFile(myDialog.FileName, toolbarManager)
+            If Not OpenBusinessCard(myDialog.FileName) Then Exit Sub
+            SetPageLayout(BusinessCardDesigner.CurrentPageLayout)
 
             currentFileName = myDialog.FileName
             Me.Text = "BRITEREX Business Card Creator - " & currentFileName

@@ -306,10 +306,8 @@ Partial Public Class MainForm
             End If
 
             theFile = e.Tool.CaptionResolved
-            BusinessCardDesigner.OpenBusinessCardFromFile(theFile)
-
-            'Add this file to the most recently used list
-            myRecentFileCollection.AddRecentFile(e.Tool.CaptionResolved, toolbarManager)
+            If Not OpenBusinessCard(theFile) Then Exit Sub
+            SetPageLayout(BusinessCardDesigner.CurrentPageLayout)
             currentFileName = e.Tool.CaptionResolved
             Me.Text = "BRITEREX Business Card Creator - " & currentFileName
         End If

@@ -33,6 +33,7 @@ Public Class PageLayout
     Private _numberDown As Integer
     Private _numberAcross As Integer
     Private _orientation As OrientationValue
+    Private _landscapeValuesSet As Boolean
 
     Public Property ManufacturerName() As String
         Get
@@ -194,6 +195,15 @@ Public Class PageLayout
     End Property
 
     ''' <summary>
+    ''' True while the values are turned: SetLandscapeValues called an odd number of times.
+    ''' </summary>
+    Public ReadOnly Property LandscapeValuesSet() As Boolean
+        Get
+            Return _landscapeValuesSet
+        End Get
+    End Property
+
+    ''' <summary>
     ''' The SKU and Description are joined with no separator between them.
     ''' </summary>
     Public Overrides Function ToString() As String
@@ -248,6 +258,8 @@ Public Class PageLayout
         temp = NumberAcross
         NumberAcross = NumberDown
         NumberDown = temp
+
+        _landscapeValuesSet = Not _landscapeValuesSet
 
     End Sub
 

@@ -193,12 +193,12 @@ Partial Public Class MainForm
     ''' On any exception the user sees a message and the method returns before the preview and
     ''' recent-file updates. A file that fails to open is never added to the recent list.
     ''' </summary>
-    Private Sub OpenBusinessCard(ByVal fileName As String)
+    Private Function OpenBusinessCard(ByVal fileName As String) As Boolean
         Try
             BusinessCardDesigner.OpenBusinessCardFromFile(fileName)
         Catch
             MessageBox.Show("There was a problem opening the Business Card. Please check to make sure that this is an BRITEREX Business Card File.", "Unable to open Business Card", MessageBoxButtons.OK)
-            Return
+            Return False
         End Try
         'Put the background into the background preview
         Properties.SetCardBackgroundPreview(BusinessCardDesigner.BusinessCardBackground)
@@ -208,11 +208,12 @@ Partial Public Class MainForm
 
         'Add the file to the recent file list
         If fileName.EndsWith(".abct") Then
-            Return
+            Return True
         End If
         myRecentFileCollection.AddRecentFile(fileName, toolbarManager)
+        Return True
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Both numeric limits come from the sheet grid. A layout 2 across and 5 down gives 10

@@ -173,6 +173,74 @@ Public Class MainFormTests
             End Sub)
     End Sub
 
+    ''' <summary>Answers File > Card Layout with Avery 8869 in the orientation given (index 1: Vertical), and file dialogs with the file given.</summary>
+    Private Shared Sub ChooseStockOrFile(ByVal dialog As Form, ByVal vertical As Boolean, ByVal file As String)
+        If TypeOf dialog Is ChangePageLayoutDialog Then
+            Find(Of UltraComboEditor)(dialog, "cmbManufacturers").Text = "Avery"
+            Find(Of UltraComboEditor)(dialog, "cmbCardStocks").Text = "8869 - Clean Edge Business Cards, White"
+            Find(Of UltraOptionSet)(dialog, "ostOrientation").CheckedIndex = If(vertical, 1, 0)
+            Press(dialog, "Done")
+        Else
+            ChooseFile(dialog, file)
+        End If
+    End Sub
+
+    <Fact>
+    Public Sub AStockTurnsExactlyAsItsOrientationAsksAndAReopenedVerticalCardStaysVertical()
+        Dim vertical As Boolean, file As String = ""
+        Dim horizontalCard As String = Path.Combine(Path.GetTempPath(), "horizontal-test.abc"), verticalCard As String = Path.Combine(Path.GetTempPath(), "vertical-test.abc")
+        IO.File.Delete(horizontalCard)
+        IO.File.Delete(verticalCard)
+        RunMainForm(
+            Sub(dialog) ChooseStockOrFile(dialog, vertical, file),
+            Sub(form)
+                Dim size As Func(Of Single()) = Function() {Designer(form).CurrentPageLayout.CardWidth, Designer(form).CurrentPageLayout.CardHeight}
+                file = horizontalCard
+                MenuItem(form, "File", "Save As").PerformClick()
+                For Each vertical In {True, False, True}
+                    MenuItem(form, "File", "Card Layout").PerformClick()
+                    Assert.Equal(If(vertical, {2.0F, 3.5F}, {3.5F, 2.0F}), size())
+                Next
+                file = verticalCard
+                MenuItem(form, "File", "Save As").PerformClick()
+
+                file = horizontalCard
+                MenuItem(form, "File", "Open").PerformClick()
+                file = verticalCard
+                MenuItem(form, "File", "Open").PerformClick()
+                Assert.Equal({2.0F, 3.5F}, size())
+                Assert.False(Designer(form).IsCardModified)
+            End Sub)
+        IO.File.Delete(horizontalCard)
+        IO.File.Delete(verticalCard)
+    End Sub
+
+    <Fact>
+    Public Sub FileOpenShowsTheCardsStockOnTheCardTabAndAFileThatIsNotACardLeavesTheCard()
+        Dim card As String = Path.Combine(Path.GetTempPath(), "stock-test.abc"), file As String = card
+        Dim messages As New List(Of String)
+        RunMainForm(
+            Sub(dialog)
+                If dialog.GetType().Name = "MessageBoxForm" Then messages.Add(dialog.Text) : dialog.Close() Else ChooseStockOrFile(dialog, False, file)
+            End Sub,
+            Sub(form)
+                MenuItem(form, "File", "Save As").PerformClick()
+                MenuItem(form, "File", "Card Layout").PerformClick()
+                MenuItem(form, "File", "Open").PerformClick()
+                Assert.Equal("Avery/5371", Find(Of Control)(form, "lblProductCode").Text)
+                Assert.Equal(10, Find(Of UltraNumericEditor)(form, "txtStartCard").MaxValue)
+
+                file = Path.Combine(Path.GetTempPath(), "bad.abc")
+                IO.File.WriteAllText(file, "not a card")
+                MenuItem(form, "File", "Open").PerformClick()
+                Assert.Equal({"Unable to open Business Card"}, messages.ToArray())
+                Assert.Equal(Title & card, form.Text)
+                Assert.Equal("5371", Designer(form).CurrentPageLayout.ProductSKU)
+                IO.File.Delete(file)
+            End Sub)
+        IO.File.Delete(card)
+    End Sub
+
     <Fact>
     Public Sub MenusFollowNoneOneOrSeveralSelectedNodes()
         RunMainForm(
