@@ -1,6 +1,7 @@
 ' Stands in for SkySoftware's shell FolderView control (SkySoftware.FolderViewControl), used by
-' BackgroundChooserDialog: a plain TreeView of the folder tree under the path it is given; the
-' selected folder's files are shown in the FileView linked to it.
+' BackgroundChooserDialog: a plain TreeView of the file system's folders (the user's home folder,
+' then the root; a folder's subfolders are read when it is expanded); the selected folder's files
+' are shown in the FileView linked to it.
 Imports System.IO
 Imports System.Windows.Forms
 
@@ -38,19 +39,34 @@ Namespace SkySoftware.FolderViewControl
         Public Property ShowUIDialogs() As Boolean
 
         ''' <summary>
-        ''' Selects the folder at path (a Windows-style path is accepted). A folder outside the tree
-        ''' shown becomes the root of a new tree of the folders under it.
+        ''' Selects the folder at path (a Windows-style path is accepted) in the tree, opening the
+        ''' folders above it.
         ''' </summary>
         Public Sub SelectNode(ByVal path As String, ByVal parent As Object, ByVal expand As Boolean)
-            Dim folder As String = NormalPath(path)
-            Dim node As TreeNode = FindNode(Nodes, folder)
-            If node Is Nothing Then
-                Nodes.Clear()
-                node = AddFolder(Nodes, folder)
+            If Nodes.Count = 0 Then
+                AddFolder(Nodes, Environment.GetFolderPath(Environment.SpecialFolder.UserProfile))
+                AddFolder(Nodes, NormalPath("/"))
             End If
+            ' The folders from the root down to the one asked for.
+            Dim chain As New List(Of String)
+            Dim folder As String = NormalPath(path)
+            Do While folder IsNot Nothing
+                chain.Insert(0, folder)
+                folder = System.IO.Path.GetDirectoryName(folder)
+            Loop
+            Dim node As TreeNode = FindNode(Nodes, chain(0))
+            For i As Integer = 1 To chain.Count - 1
+                LoadFolders(node)
+                node = FindNode(node.Nodes, chain(i))
+            Next
             If expand Then node.Expand()
             SelectedNode = node
             ShowFolder(node)
+        End Sub
+
+        Protected Overrides Sub OnBeforeExpand(ByVal e As TreeViewCancelEventArgs)
+            LoadFolders(e.Node)
+            MyBase.OnBeforeExpand(e)
         End Sub
 
         Protected Overrides Sub OnAfterSelect(ByVal e As TreeViewEventArgs)
@@ -68,19 +84,26 @@ Namespace SkySoftware.FolderViewControl
             Return path
         End Function
 
+        ''' <summary>A folder's node, holding a blank child in place of its subfolders until it is expanded.</summary>
         Private Function AddFolder(ByVal into As TreeNodeCollection, ByVal folder As String) As TreeNode
             Dim name As String = System.IO.Path.GetFileName(folder)
             Dim node As TreeNode = into.Add(If(name = "", folder, name))
             node.Tag = folder
-            Dim subFolders As String() = Directory.GetDirectories(folder)
+            node.Nodes.Add("")
+            Return node
+        End Function
+
+        Private Sub LoadFolders(ByVal node As TreeNode)
+            If node.Nodes.Count <> 1 OrElse node.Nodes(0).Tag IsNot Nothing Then Return
+            node.Nodes.Clear()
+            Dim subFolders As String() = Directory.GetDirectories(CStr(node.Tag))
             Array.Sort(subFolders, StringComparer.OrdinalIgnoreCase)
             For Each subFolder As String In subFolders
                 If ShowHiddenObjects OrElse (File.GetAttributes(subFolder) And FileAttributes.Hidden) = 0 Then
                     AddFolder(node.Nodes, subFolder)
                 End If
             Next
-            Return node
-        End Function
+        End Sub
 
         Friend Function FindNode(ByVal within As TreeNodeCollection, ByVal folder As String) As TreeNode
             For Each node As TreeNode In within

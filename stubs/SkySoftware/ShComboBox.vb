@@ -1,7 +1,7 @@
 ' Stands in for SkySoftware's shell ShComboBox control (SkySoftware.ShComboBoxControl), used by
-' BackgroundChooserDialog: a plain drop-down list of the folders of the linked FolderView's tree.
-' It shows the folder selected there, and choosing a folder in it selects it there (or, with no
-' folder view, shows it in the linked FileView).
+' BackgroundChooserDialog: a plain drop-down list of the folder selected in the linked FolderView
+' and the folders above it. It shows the folder selected there, and choosing a folder in it selects
+' it there (or, with no folder view, shows it in the linked FileView).
 Imports System.Windows.Forms
 
 Namespace SkySoftware.ShComboBoxControl
@@ -32,16 +32,13 @@ Namespace SkySoftware.ShComboBoxControl
         Private Sub FolderView_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs)
             _updating = True
             Items.Clear()
-            AddFolders(_folderView.Nodes)
+            Dim node As TreeNode = e.Node
+            Do While node IsNot Nothing
+                Items.Insert(0, CStr(node.Tag))
+                node = node.Parent
+            Loop
             SelectedItem = CStr(e.Node.Tag)
             _updating = False
-        End Sub
-
-        Private Sub AddFolders(ByVal nodes As TreeNodeCollection)
-            For Each node As TreeNode In nodes
-                Items.Add(CStr(node.Tag))
-                AddFolders(node.Nodes)
-            Next
         End Sub
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
