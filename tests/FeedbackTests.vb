@@ -7,8 +7,8 @@ Imports FogBugzServer
 
 ''' <summary>
 ''' Send Feedback and the unhandled-error report, against the stand-in report server on a free
-''' loopback port; the program's HTTP goes through it as a proxy, as the start command's
-''' http_proxy does, so the URLs in the code stay as written.
+''' loopback port; the program's HTTP goes through it as a proxy, as the program's config
+''' (src/App.config) does, so the URLs in the code stay as written.
 ''' </summary>
 Public Class FeedbackTests
     Implements IDisposable

@@ -1,7 +1,7 @@
 ' Stands in for the FogBugz report server (scoutSubmit.asp) that FeedbackForm and
 ' ThreadExceptionHandler post to. It listens on 127.0.0.1 only and takes proxy-style requests
 ' (absolute URL in the request line), so the program's fixed URLs reach it when its HTTP goes
-' through http_proxy=http://127.0.0.1:PORT. Each report is appended with all its fields to a file.
+' through the proxy http://127.0.0.1:PORT (src/App.config names it). Each report is appended with all its fields to a file.
 ' Usage: mono FogBugzServer.exe PORT [REPORTFILE]   (REPORTFILE defaults to reports.txt beside it)
 Imports System.IO
 Imports System.Net
