@@ -200,6 +200,36 @@ Public Class PrintingTests
         Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(File.ReadAllText(pdf), "/Type\s*/Page\b").Count)
     End Sub
 
+    ''' <summary>Types into the box's text, with no Enter and without leaving it.</summary>
+    Private Shared Sub TypeInto(ByVal parent As Control, ByVal name As String, ByVal text As String)
+        Find(Of UltraNumericEditor)(parent, name).Controls.OfType(Of TextBox)().First().Text = text
+    End Sub
+
+    <Fact>
+    Public Sub FilePrintDrawsTheStartAndNumberTypedIntoTheDialog()
+        Dim typed As String() = Nothing
+        WithMainForm(Sub(dlg)
+                         Find(Of UltraComboEditor)(dlg, "cmbInstalledPrinters").Text = "PDF"
+                         TypeInto(dlg, "txtStartCard", typed(0))
+                         TypeInto(dlg, "txtNumberOfCards", typed(1))
+                     End Sub,
+                     Sub(main)
+                         Dim drawn As New List(Of String)
+                         For Each typed In {({"4", "3"}), ({"3", "0"})}
+                             ' Start Card 5 and Number of Cards 2 typed on the Preview tab first.
+                             TypeInto(main, "txtStartCard", "5")
+                             TypeInto(main, "txtNumberOfCards", "2")
+                             Assert.Equal({5, 2}, StartAndNumber(main))
+                             Dim controller As New PreviewPrintController()
+                             PrintDocumentOf(main).PrintController = controller
+                             ClickMenu(main, "Print")
+                             drawn.AddRange(InkedSlots(controller.GetPreviewPageInfo()))
+                         Next
+                         ' 0 cards is the editor's least, 1.
+                         Assert.Equal({"...XXX....", "..X......."}, drawn)
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub NoPrinterOrOneNotInTheListGivesTheProgramsMessages()
         Dim typed As String = ""

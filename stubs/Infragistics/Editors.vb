@@ -78,6 +78,16 @@ Namespace Infragistics.Win.UltraWinEditors
             End Set
         End Property
 
+        ''' <summary>Text set or typed is the value at once, kept between MinValue and MaxValue.</summary>
+        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+            MyBase.OnTextChanged(e)
+            Dim d As Decimal
+            If Decimal.TryParse(Text, d) Then
+                Value = d
+                If Text <> Value.ToString() Then Text = Value.ToString()
+            End If
+        End Sub
+
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
             MyBase.OnLeave(e)
             RaiseEvent AfterExitEditMode(Me, EventArgs.Empty)
