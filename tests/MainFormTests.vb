@@ -275,4 +275,47 @@ Public Class MainFormTests
         IO.File.Delete(file)
     End Sub
 
+    ''' <summary>
+    ''' A key as the message loop hands it to the focused control: its ProcessCmdKey, where the menus
+    ''' see their shortcuts, then, if that leaves it, the control's own handling.
+    ''' </summary>
+    Private Shared Sub Key(ByVal form As MainForm, ByVal keyData As Keys)
+        Dim focused As Control = All(Of Control)(form).FirstOrDefault(Function(c) c.Focused)
+        If focused Is Nothing Then Return
+        Dim args As Object() = {Message.Create(focused.Handle, &H100, New IntPtr(keyData And Keys.KeyCode), IntPtr.Zero), keyData}
+        If CBool(GetType(Control).GetMethod("ProcessCmdKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(focused, args)) Then Return
+        GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(focused, {args(0)})
+    End Sub
+
+    ''' <summary>A left-button drag on the card between two card points (100 %).</summary>
+    Private Shared Sub Drag(ByVal form As MainForm, ByVal from As PointF, ByVal [to] As PointF)
+        For Each e In {("OnMouseDown", from), ("OnMouseMove", [to]), ("OnMouseUp", [to])}
+            Dim p As PointF = Diagram(form).View.ViewToDeviceF(e.Item2)
+            GetType(Control).GetMethod(e.Item1, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Diagram(form), {New MouseEventArgs(MouseButtons.Left, 1, CInt(p.X), CInt(p.Y), 0)})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub EditingKeysTypedIntoANewTextStayInItAndEscGivesTheKeyboardBackToTheCard()
+        RunMainForm(
+            Nothing,
+            Sub(form)
+                Dim nodes As NodeCollection = Diagram(form).Model.Nodes
+                Designer(form).ActivateTool("RectangleTool")
+                Drag(form, New PointF(24, 24), New PointF(96, 72))
+                Dim rectangle As Object = nodes(0)
+                Key(form, Keys.Control Or Keys.C)
+                Designer(form).ActivateTool("TextTool")
+                Drag(form, New PointF(144, 120), New PointF(264, 144))
+                Key(form, Keys.Control Or Keys.V)
+                Key(form, Keys.Control Or Keys.A)
+                Assert.Equal({rectangle}, nodes.Cast(Of Object)().ToArray())
+
+                ' The empty text is dropped; the rectangle is still selected.
+                Key(form, Keys.Escape)
+                Key(form, Keys.Delete)
+                Assert.Empty(nodes)
+            End Sub)
+    End Sub
+
 End Class

@@ -141,6 +141,7 @@ Namespace Infragistics.Win.UltraWinTabControl
         End Property
 
         Private _quiet As Boolean
+        Private _again As Boolean
         Private _lastSelected As UltraTab
 
         Public Sub New()
@@ -173,6 +174,8 @@ Namespace Infragistics.Win.UltraWinTabControl
 
         ''' <summary>Shows the pages of the visible tabs in tab order; the shared page is never a tab.</summary>
         Friend Sub ShowPages()
+            ' A page put in can take the focus, and a focus change can show or hide tabs: that waits for this call.
+            If _quiet Then _again = True : Return
             Dim keep As UltraTab = _lastSelected
             _quiet = True
             Try
@@ -200,6 +203,7 @@ Namespace Infragistics.Win.UltraWinTabControl
             Finally
                 _quiet = False
             End Try
+            If _again Then _again = False : ShowPages()
             CheckSelection()
         End Sub
 

@@ -171,7 +171,7 @@ Namespace Infragistics.Win.UltraWinToolbars
             Dim sp As SharedProps = SharedProps
             Dim item As ToolStripItem
             If inMenu Then
-                Dim mi As New ToolStripMenuItem(sp.Caption)
+                Dim mi As New ShortcutMenuItem With {.Text = sp.Caption}
                 If sp.Shortcut <> Shortcut.None Then
                     Try
                         mi.ShortcutKeys = CType(sp.Shortcut, Keys)
@@ -194,6 +194,19 @@ Namespace Infragistics.Win.UltraWinToolbars
             AddHandler item.MouseEnter, Sub() PerformActivate()
             sp.Items.Add(item)
             Return item
+        End Function
+    End Class
+
+    ''' <summary>A menu item that leaves its editing shortcut (Ctrl+A/C/V/X/Z/Y, Del) to a text box that has the keyboard.</summary>
+    Friend Class ShortcutMenuItem
+        Inherits ToolStripMenuItem
+
+        Protected Overrides Function ProcessCmdKey(ByRef m As Message, ByVal keyData As Keys) As Boolean
+            Select Case keyData
+                Case Keys.Control Or Keys.A, Keys.Control Or Keys.C, Keys.Control Or Keys.V, Keys.Control Or Keys.X, Keys.Control Or Keys.Z, Keys.Control Or Keys.Y, Keys.Delete
+                    If TypeOf Control.FromHandle(m.HWnd) Is TextBoxBase Then Return False
+            End Select
+            Return MyBase.ProcessCmdKey(m, keyData)
         End Function
     End Class
 

@@ -1231,6 +1231,8 @@ Namespace Syncfusion.Windows.Forms.Diagram.Controls
             RemoveHandler ed.LostFocus, AddressOf EditorLostFocus
             RemoveHandler ed.KeyDown, AddressOf EditorKeyDown
             Dim text As String = ed.Text
+            ' The keyboard comes back to the diagram (Esc), unless it has gone elsewhere already.
+            If ed.Focused Then Focus()
             Controls.Remove(ed)
             If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf ed.Dispose)) Else ed.Dispose()
             If _editNode IsNot Nothing Then
