@@ -358,8 +358,7 @@ Public Class MainFormTests
     ''' <summary>A left-button drag on the card between two card points (100 %).</summary>
     Private Shared Sub Drag(ByVal form As MainForm, ByVal from As PointF, ByVal [to] As PointF)
         For Each e In {("OnMouseDown", from), ("OnMouseMove", [to]), ("OnMouseUp", [to])}
-            Dim p As PointF = Diagram(form).View.ViewToDeviceF(e.Item2)
-            GetType(Control).GetMethod(e.Item1, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Diagram(form), {New MouseEventArgs(MouseButtons.Left, 1, CInt(p.X), CInt(p.Y), 0)})
+            TemplatesAndDrawingTests.Mouse(Diagram(form), e.Item1, e.Item2.X, e.Item2.Y)
         Next
     End Sub
 

@@ -9,7 +9,7 @@ Imports Syncfusion.Windows.Forms.Diagram
 Public Class TemplatesAndDrawingTests
 
     ''' <summary>Sends a left-button mouse event (OnMouseDown, OnMouseMove, OnMouseUp, OnMouseDoubleClick) to the diagram at a card point (100 %).</summary>
-    Private Shared Sub Mouse(ByVal diagram As BusinessCardDiagramClass, ByVal handler As String, ByVal x As Single, ByVal y As Single)
+    Friend Shared Sub Mouse(ByVal diagram As BusinessCardDiagramClass, ByVal handler As String, ByVal x As Single, ByVal y As Single)
         Dim p As PointF = diagram.View.ViewToDeviceF(New PointF(x, y))
         GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(diagram, {New MouseEventArgs(MouseButtons.Left, 1, CInt(p.X), CInt(p.Y), 0)})
     End Sub
