@@ -34,43 +34,51 @@ Public Class BackgroundChooserTests
             Graphics.FromImage(gradient).Clear(Color.Orange)
             gradient.Save(Path.Combine(folder, "Gradient.png"), ImageFormat.Png)
         End Using
-        Try
-            Using form As New Form()
-                Dim properties As New PropertiesControl()
-                form.Controls.Add(properties)
-                form.Show()
-                Dim background As Image = Nothing
-                AddHandler properties.CardPropertyChanged, Sub(s, e) background = e.CardProperties.BackgroundImage
-                Dim failure As Exception = Nothing
-                Using timer As New Timer With {.Interval = 100}
-                    AddHandler timer.Tick,
-                        Sub()
-                            Dim dialog As BackgroundChooserDialog = Application.OpenForms.OfType(Of BackgroundChooserDialog)().FirstOrDefault(Function(f) f.Visible)
-                            If dialog Is Nothing Then Return
-                            timer.Stop()
-                            Try
-                                ' Up to the root of the folder tree, then down into the folder, as a user opens it.
-                                Dim tree As TreeView = CType(dialog.Controls.Find("folderViewer", True)(0), TreeView)
-                                Dim node As TreeNode = tree.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "/")
-                                For Each name As String In folder.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
-                                    node.Expand()
-                                    node = node.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = name)
-                                Next
-                                tree.SelectedNode = node
-                                CType(dialog.Controls.Find("fileViewer", True)(0), ListView).Items.Cast(Of ListViewItem)().Single(Function(item) item.Text = "Gradient.png").Selected = True
-                                CType(dialog.Controls.Find("cmdDone", True)(0), Button).PerformClick()
-                            Catch ex As Exception
-                                failure = ex
-                                dialog.Close()
-                            End Try
-                        End Sub
-                    timer.Start()
-                    CType(properties.Controls.Find("cmdSetCardBackground", True)(0), Button).PerformClick()
+        Dim background As Image = Nothing, failure As Exception = Nothing
+        ' The dialog runs on a thread of its own: its message loop must be one that no earlier test has asked to
+        ' quit (Application.Exit in the error handler).
+        Dim chooser As New Threading.Thread(
+            Sub()
+                Using form As New Form()
+                    Dim properties As New PropertiesControl()
+                    form.Controls.Add(properties)
+                    form.Show()
+                    AddHandler properties.CardPropertyChanged, Sub(s, e) background = e.CardProperties.BackgroundImage
+                    Using timer As New Timer With {.Interval = 100}
+                        AddHandler timer.Tick,
+                            Sub()
+                                Dim dialog As BackgroundChooserDialog = Application.OpenForms.OfType(Of BackgroundChooserDialog)().FirstOrDefault(Function(f) f.Visible)
+                                If dialog Is Nothing Then Return
+                                timer.Stop()
+                                Try
+                                    ' Up to the root of the folder tree, then down into the folder, as a user opens it.
+                                    Dim tree As TreeView = CType(dialog.Controls.Find("folderViewer", True)(0), TreeView)
+                                    Dim node As TreeNode = tree.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "/")
+                                    For Each name As String In folder.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
+                                        node.Expand()
+                                        node = node.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = name)
+                                    Next
+                                    tree.SelectedNode = node
+                                    CType(dialog.Controls.Find("fileViewer", True)(0), ListView).Items.Cast(Of ListViewItem)().Single(Function(item) item.Text = "Gradient.png").Selected = True
+                                    CType(dialog.Controls.Find("cmdDone", True)(0), Button).PerformClick()
+                                Catch ex As Exception
+                                    failure = ex
+                                    dialog.Close()
+                                End Try
+                            End Sub
+                        timer.Start()
+                        CType(properties.Controls.Find("cmdSetCardBackground", True)(0), Button).PerformClick()
+                    End Using
                 End Using
-                If failure IsNot Nothing Then Throw New Exception("choosing the picture failed", failure)
-                Assert.Equal(New Size(20, 10), background.Size)
-                Assert.Equal(Color.Orange.ToArgb(), CType(background, Bitmap).GetPixel(5, 5).ToArgb())
-            End Using
+            End Sub)
+        chooser.SetApartmentState(Threading.ApartmentState.STA)
+        chooser.IsBackground = True
+        Try
+            chooser.Start()
+            Assert.True(chooser.Join(30000), "the background chooser was not answered")
+            If failure IsNot Nothing Then Throw New Exception("choosing the picture failed", failure)
+            Assert.Equal(New Size(20, 10), background.Size)
+            Assert.Equal(Color.Orange.ToArgb(), CType(background, Bitmap).GetPixel(5, 5).ToArgb())
         Finally
             Directory.Delete(folder, True)
         End Try
