@@ -283,7 +283,7 @@ Public Class PersonalInformationControl
             dragRect.Y = dragRect.Y - CInt(System.Windows.Forms.SystemInformation.DragSize.Height / 2)
 
 
-            If dragRect.Contains(mouseCurrentPoint) Then
+            If Not dragRect.Contains(mouseCurrentPoint) Then
                 If thisTree.GetNodeFromPoint(e.X, e.Y) IsNot Nothing Then
                     ' The dragged object is the active node, not necessarily the node under the
                     ' cursor.

@@ -6,6 +6,7 @@ Imports System.Threading
 Imports System.Windows.Forms
 Imports BusinessCardVersion3
 Imports Infragistics.Win.UltraWinEditors
+Imports Infragistics.Win.UltraWinTabControl
 Imports Infragistics.Win.UltraWinTree
 Imports Syncfusion.Windows.Forms.Diagram
 
@@ -382,6 +383,50 @@ Public Class MainFormTests
                 Key(form, Keys.Escape)
                 Key(form, Keys.Delete)
                 Assert.Empty(nodes)
+            End Sub)
+    End Sub
+
+    ''' <summary>A left-button mouse message (down, move, up) at a point of a control: to its window procedure or, posted, to its thread's queue.</summary>
+    Private Shared Sub MouseMessage(ByVal target As Control, ByVal msg As Integer, ByVal at As Point, Optional ByVal posted As Boolean = False)
+        Dim m As Message = Message.Create(target.Handle, msg, New IntPtr(1), New IntPtr(at.Y << 16 Or at.X))
+        If Not posted Then
+            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {m})
+            Return
+        End If
+        Dim msgType As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.Msg")
+        GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").
+            GetMethod("PostMessage", BindingFlags.NonPublic Or BindingFlags.Static, Nothing, {GetType(IntPtr), msgType, GetType(IntPtr), GetType(IntPtr)}, Nothing).
+            Invoke(Nothing, {m.HWnd, [Enum].ToObject(msgType, msg), m.WParam, m.LParam})
+    End Sub
+
+    <Fact>
+    Public Sub APersonalInformationRowIsDraggedOntoTheCardOnceTheMouseLeavesTheDragBoxAndNotOnAWobble()
+        RunMainForm(
+            Nothing,
+            Sub(form)
+                Dim tabs As UltraTabControl = Find(Of UltraTabControl)(Find(Of ObjectToolbox)(form, "ObjectToolbox"), "UltraTabControl1")
+                tabs.SelectedTab = tabs.Tabs(2)
+                Dim tree As UltraTree = Find(Of UltraTree)(form, "tvwPersonalInformation")
+                Dim row As UltraTreeNode = tree.Nodes(0).Nodes(2)
+                row.EnsureVisible()
+                Dim press As Point = row.Bounds.Location + New Size(4, 4)
+
+                ' The mouse waits over the card. Mono's drag loop takes the thread's messages until the button
+                ' is released: a move is posted beforehand, and the release once the card is dragged over.
+                Cursor.Position = Diagram(form).PointToScreen(Point.Round(Diagram(form).View.ViewToDeviceF(New PointF(120, 60))))
+                Application.DoEvents()
+                AddHandler Diagram(form).DragOver, Sub() MouseMessage(tree, &H202, press, posted:=True)
+                MouseMessage(tree, &H200, press, posted:=True)
+                MouseMessage(tree, &H201, press)
+                MouseMessage(tree, &H200, press + New Size(1, 1))
+                Assert.Empty(Diagram(form).Model.Nodes)
+                MouseMessage(tree, &H200, press + New Size(0, SystemInformation.DragSize.Height))
+                ' The drop reaches the card through the window's own message loop.
+                For i As Integer = 1 To 20
+                    Application.DoEvents()
+                    Thread.Sleep(50)
+                Next
+                Assert.Equal({"Address Line 1"}, Diagram(form).Model.Nodes.OfType(Of TextNode)().Select(Function(t) t.Text).ToArray())
             End Sub)
     End Sub
 
