@@ -44,6 +44,27 @@ Public Class ChangePageLayoutDialog
         End Get
     End Property
 
+    ''' <summary>
+    ''' The layouts are the program's own (the designer's current card and the toolbar use them): the
+    ''' orientation each had before the dialog first wrote to it, keyed by the layout.
+    ''' </summary>
+    Private _orientationsBefore As New Hashtable
+
+    Private Sub NoteOrientation()
+        If Not _orientationsBefore.ContainsKey(_selectedPageLayout) Then _orientationsBefore.Add(_selectedPageLayout, _selectedPageLayout.Orientation)
+    End Sub
+
+    ''' <summary>
+    ''' Every layout written to gets its orientation back, except the one returned on Done.
+    ''' </summary>
+    Private Sub ChangePageLayoutDialog_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim layout As PageLayout
+        For Each layout In _orientationsBefore.Keys
+            If Not (DialogResult = Windows.Forms.DialogResult.OK AndAlso layout Is _selectedPageLayout) Then
+                layout.Orientation = _orientationsBefore(layout)
+            End If
+        Next
+    End Sub
 
     Private Sub ChangePageLayoutDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -95,6 +116,7 @@ Public Class ChangePageLayoutDialog
             Else
                 lblDescription.Text = SelectedPageLayout.CompleteDescription()
                 lblPrinterType.Text = SelectedPageLayout.PrinterType
+                NoteOrientation()
                 ' Index 0 is the item shown as "Horizontal", which ostOrientation_ValueChanged
                 ' maps to Portrait.
                 ostOrientation.CheckedIndex = 0  ' snap it to portrait whenever anything changes
@@ -110,6 +132,7 @@ Public Class ChangePageLayoutDialog
         _selectedPageLayout = PredefinedPageLayouts.GetPageLayoutByManufacturerNameAndSKU("Custom", cmbCustomLayoutNames.Text)
         If _selectedPageLayout Is Nothing Then Return
         lblCustomDescription.Text = SelectedPageLayout.CompleteDescription()
+        NoteOrientation()
         ostCustomOrientation.CheckedIndex = 0  ' snap it to portrait whenever anything changes
         _selectedPageLayout.Orientation = PageLayout.OrientationValue.Portrait
         cmdDone.Enabled = True

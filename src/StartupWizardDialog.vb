@@ -93,8 +93,9 @@ Public Class StartupWizardDialog
         lblDescription.Text = SelectedPageLayout.CompleteDescription()
         lblPrinterType.Text = SelectedPageLayout.PrinterType
         ' If this changes the index, ostOrientation_ValueChanged writes the orientation into the
-        ' newly fetched layout.
+        ' newly fetched layout; an index already 0 raises no ValueChanged, so the layout is set too.
         ostOrientation.CheckedIndex = 0
+        _selectedPageLayout.Orientation = PageLayout.OrientationValue.Portrait
         cmdDone.Enabled = True
     End Sub
 

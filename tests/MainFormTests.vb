@@ -174,13 +174,13 @@ Public Class MainFormTests
             End Sub)
     End Sub
 
-    ''' <summary>Answers File > Card Layout with Avery 8869 in the orientation given (index 1: Vertical), and file dialogs with the file given.</summary>
-    Private Shared Sub ChooseStockOrFile(ByVal dialog As Form, ByVal vertical As Boolean, ByVal file As String)
+    ''' <summary>Answers File > Card Layout with the Avery stock (8869 unless given) in the orientation given (index 1: Vertical) and the button given, and file dialogs with the file given.</summary>
+    Private Shared Sub ChooseStockOrFile(ByVal dialog As Form, ByVal vertical As Boolean, ByVal file As String, Optional ByVal stock As String = "8869 - Clean Edge Business Cards, White", Optional ByVal button As String = "Done")
         If TypeOf dialog Is ChangePageLayoutDialog Then
             Find(Of UltraComboEditor)(dialog, "cmbManufacturers").Text = "Avery"
-            Find(Of UltraComboEditor)(dialog, "cmbCardStocks").Text = "8869 - Clean Edge Business Cards, White"
+            Find(Of UltraComboEditor)(dialog, "cmbCardStocks").Text = stock
             Find(Of UltraOptionSet)(dialog, "ostOrientation").CheckedIndex = If(vertical, 1, 0)
-            Press(dialog, "Done")
+            Press(dialog, button)
         Else
             ChooseFile(dialog, file)
         End If
@@ -214,6 +214,33 @@ Public Class MainFormTests
             End Sub)
         IO.File.Delete(horizontalCard)
         IO.File.Delete(verticalCard)
+    End Sub
+
+    <Fact>
+    Public Sub ACancelledCardLayoutLeavesTheCardAndEveryStockInTheirOrientation()
+        Dim vertical As Boolean = True, stock As String = "8869 - Clean Edge Business Cards, White", button As String = "Done"
+        RunMainForm(
+            Sub(dialog) ChooseStockOrFile(dialog, vertical, "", stock, button),
+            Sub(form)
+                MenuItem(form, "File", "Card Layout").PerformClick()
+                ' The same stock picked again snaps to Horizontal, then Cancel.
+                vertical = False : button = "Cancel"
+                MenuItem(form, "File", "Card Layout").PerformClick()
+                Dim layout As PageLayout = Designer(form).CurrentPageLayout
+                Assert.Equal(PageLayout.OrientationValue.Landscape, layout.Orientation)
+                Assert.Equal({2.0F, 3.5F}, {layout.CardWidth, layout.CardHeight})
+
+                vertical = True : stock = "8371 - Ink Jet Business Cards, White"
+                MenuItem(form, "File", "Card Layout").PerformClick()
+                Dim bar As ToolStrip = Find(Of ToolStrip)(form, "tbrPageLayout")
+                Dim combos As ToolStripComboBox() = bar.Items.OfType(Of ToolStripComboBox)().ToArray()
+                combos(0).SelectedIndex = combos(0).FindStringExact("Avery")
+                combos(1).SelectedIndex = combos(1).FindString("8371 ")
+                bar.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Change Card Layout").PerformClick()
+                layout = Designer(form).CurrentPageLayout
+                Assert.Equal("8371", layout.ProductSKU)
+                Assert.Equal({3.5F, 2.0F}, {layout.CardWidth, layout.CardHeight})
+            End Sub)
     End Sub
 
     <Fact>

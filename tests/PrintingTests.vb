@@ -48,9 +48,14 @@ Public Class PrintingTests
             If TypeOf dialog Is BuyNowDialog Then
                 Find(Of Button)(dialog, "cmdDone").PerformClick()
             ElseIf TypeOf dialog Is StartupWizardDialog Then
+                Dim stocks As UltraComboEditor = Find(Of UltraComboEditor)(dialog, "cmbCardStocks"), orientation As UltraOptionSet = Find(Of UltraOptionSet)(dialog, "ostOrientation")
                 Find(Of UltraComboEditor)(dialog, "cmbManufacturers").Value = stock(0)
-                Find(Of UltraComboEditor)(dialog, "cmbCardStocks").Value = stock(1)
-                If stock.Length > 2 Then Find(Of UltraOptionSet)(dialog, "ostOrientation").CheckedIndex = 1
+                ' The stock turned Vertical, left for another and picked again comes back Horizontal.
+                stocks.Value = stock(1)
+                orientation.CheckedIndex = 1
+                stocks.SelectedIndex = If(stocks.SelectedIndex = 0, 1, 0)
+                stocks.Value = stock(1)
+                If stock.Length > 2 Then orientation.CheckedIndex = 1
                 Find(Of Button)(dialog, "cmdDone").PerformClick()
             ElseIf TypeOf dialog Is BusinessCardVersion3.PrintDialog Then
                 answerPrint(dialog)
