@@ -155,16 +155,21 @@ Public Class MainFormTests
         IO.File.Delete(file)
     End Sub
 
+    ''' <summary>Picks Avery and the stock with the product code given on the page-layout toolbar, then its Change Card Layout.</summary>
+    Private Shared Sub ChangeLayoutOnToolbar(ByVal form As MainForm, ByVal sku As String)
+        Dim bar As ToolStrip = Find(Of ToolStrip)(form, "tbrPageLayout")
+        Dim combos As ToolStripComboBox() = bar.Items.OfType(Of ToolStripComboBox)().ToArray()
+        combos(0).SelectedIndex = combos(0).FindStringExact("Avery")
+        combos(1).SelectedIndex = combos(1).FindString(sku & " ")
+        bar.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Change Card Layout").PerformClick()
+    End Sub
+
     <Fact>
     Public Sub TheLayoutToolbarSetsTheDesignersLayoutAndThePrintingLimits()
         RunMainForm(
             Nothing,
             Sub(form)
-                Dim bar As ToolStrip = Find(Of ToolStrip)(form, "tbrPageLayout")
-                Dim combos As ToolStripComboBox() = bar.Items.OfType(Of ToolStripComboBox)().ToArray()
-                combos(0).SelectedIndex = combos(0).FindStringExact("Avery")
-                combos(1).SelectedIndex = combos(1).FindString("8869 ")
-                bar.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Change Card Layout").PerformClick()
+                ChangeLayoutOnToolbar(form, "8869")
 
                 Dim layout As PageLayout = Designer(form).CurrentPageLayout
                 Assert.Equal("8869", layout.ProductSKU)
@@ -232,11 +237,7 @@ Public Class MainFormTests
 
                 vertical = True : stock = "8371 - Ink Jet Business Cards, White"
                 MenuItem(form, "File", "Card Layout").PerformClick()
-                Dim bar As ToolStrip = Find(Of ToolStrip)(form, "tbrPageLayout")
-                Dim combos As ToolStripComboBox() = bar.Items.OfType(Of ToolStripComboBox)().ToArray()
-                combos(0).SelectedIndex = combos(0).FindStringExact("Avery")
-                combos(1).SelectedIndex = combos(1).FindString("8371 ")
-                bar.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Change Card Layout").PerformClick()
+                ChangeLayoutOnToolbar(form, "8371")
                 layout = Designer(form).CurrentPageLayout
                 Assert.Equal("8371", layout.ProductSKU)
                 Assert.Equal({3.5F, 2.0F}, {layout.CardWidth, layout.CardHeight})
