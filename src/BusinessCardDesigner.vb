@@ -234,6 +234,8 @@ Public Class BusinessCardDesigner
 #Region " Zoom Functions "
 
 	Private Sub sbrZoom_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles sbrZoom.Scroll
+		' The bar takes the new value only after this event, so it is set here first.
+		Me.sbrZoom.Value = e.NewValue
 		Me.RefreshDiagramForZoom()
 	End Sub
 
@@ -574,6 +576,8 @@ Public Class BusinessCardDesigner
 			Dim myBitmap As New Bitmap(target.Width, target.Height, myCopy.PixelFormat)
 			Dim myGraphic As Graphics = Graphics.FromImage(myBitmap)
 			myGraphic.DrawImage(myCopy, dest, target.X, target.Y, target.Width, target.Height, GraphicsUnit.Pixel)
+			myGraphic.Dispose()
+			myCopy.Dispose()
 			Return myBitmap
 
 		Catch Ex As Exception
@@ -624,10 +628,10 @@ Public Class BusinessCardDesigner
 			textNodeToInsert.Location = Me.businessCardDiagram.View.DeviceToView(pointToDrop)
 			textNodeToInsert.Location = New PointF(textNodeToInsert.Location.X / (Me.businessCardDiagram.View.Magnification.Width / 100.0F), textNodeToInsert.Location.Y / (Me.businessCardDiagram.View.Magnification.Height / 100.0F))
 			If textNodeToInsert.Location.X + textNodeToInsert.Width >= Me.businessCardDiagram.Model.Width Then
-				textNodeToInsert.Location = New PointF((Me.businessCardDiagram.Model.Width - textNodeToInsert.Width - 1.0F) / (Me.businessCardDiagram.View.Magnification.Width / 100.0F), textNodeToInsert.Location.Y / (Me.businessCardDiagram.View.Magnification.Height / 100.0F))
+				textNodeToInsert.Location = New PointF(Me.businessCardDiagram.Model.Width - textNodeToInsert.Width - 1.0F, textNodeToInsert.Location.Y)
 			End If
 			If textNodeToInsert.Location.Y + textNodeToInsert.Height >= Me.businessCardDiagram.Model.Height Then
-				textNodeToInsert.Location = New PointF(textNodeToInsert.Location.X / (Me.businessCardDiagram.View.Magnification.Width / 100.0F), (Me.businessCardDiagram.Model.Height - textNodeToInsert.Height - 1.0F) / (Me.businessCardDiagram.View.Magnification.Height / 100.0F))
+				textNodeToInsert.Location = New PointF(textNodeToInsert.Location.X, Me.businessCardDiagram.Model.Height - textNodeToInsert.Height - 1.0F)
 			End If
 
 			Me.InsertTextNodeAtPointInView(textNodeToInsert, textNodeToInsert.Location)
@@ -710,10 +714,12 @@ Public Class BusinessCardDesigner
 		openFileDialog1.Multiselect = False
 
 		If openFileDialog1.ShowDialog() = DialogResult.Cancel Then
+			openFileDialog1.Dispose()
 			Exit Sub
 		End If
 
 		If openFileDialog1.FileName = "" Then
+			openFileDialog1.Dispose()
 			Exit Sub
 		End If
 
@@ -725,6 +731,7 @@ Public Class BusinessCardDesigner
 		ElseIf theFileExtension = "emf" OrElse theFileExtension = "wmf" Then
 			Me.InsertMetafileNodeAtCenter(openFileDialog1.FileName)
 		End If
+		openFileDialog1.Dispose()
 	End Sub
 
 	Private Sub InsertBitmapNodeAtCenter(ByVal fileName As String)

@@ -125,28 +125,36 @@ Public Class CardPropertiesControl
         If myDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' An OK result with no file chosen leaves the card unchanged and raises no event.
             If myDialog.SelectedFile = "" Then
+                myDialog.Dispose()
                 Exit Sub
             End If
 
             Try
+                ' The picture shown before is let go once the new one has reached the card; it
+                ' may be the card's own background, which the card lets go of too.
+                Dim previousImage As Image = pbxCardBackground.Image
                 pbxCardBackground.Image = Image.FromFile(myDialog.SelectedFile)
                 ' The stored background is the same Image object the preview shows.
                 myCardProperties.BackgroundImage = pbxCardBackground.Image
                 ' Handlers get the same CardPropertiesClass instance this control keeps changing,
                 ' not a copy. The sender is the clicked button, not this control.
                 RaiseEvent CardPropertyChanged(sender, New CardPropertyChangedEventArgs(myCardProperties))
+                If Not previousImage Is Nothing Then previousImage.Dispose()
             Catch ex As Exception
                 MessageBox.Show("This file is not a valid picture file. Please check the file you selected and try again.", "Invalid picture file.")
             End Try
         End If
+        myDialog.Dispose()
     End Sub
 
     Private Sub cmdClearCardBackground_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClearCardBackground.Click
         ' The placeholder picture is only for the preview. The card property below is set to
         ' Nothing.
+        Dim previousImage As Image = pbxCardBackground.Image
         pbxCardBackground.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "NotSelected.Png"))
         myCardProperties.BackgroundImage = Nothing
         RaiseEvent CardPropertyChanged(sender, New CardPropertyChangedEventArgs(myCardProperties))
+        If Not previousImage Is Nothing Then previousImage.Dispose()
     End Sub
 
     Public Event PageLayoutChanged(ByVal sender As Object, ByVal e As PageLayoutChangedEventArgs)
@@ -159,10 +167,12 @@ Public Class CardPropertiesControl
         ' Only Cancel stops here. Any other dialog result raises PageLayoutChanged with the
         ' dialog's SelectedPageLayout.
         If myDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+            myDialog.Dispose()
             Exit Sub
         End If
 
         RaiseEvent PageLayoutChanged(sender, New PageLayoutChangedEventArgs(myDialog.SelectedPageLayout))
+        myDialog.Dispose()
 
     End Sub
 

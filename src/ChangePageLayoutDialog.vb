@@ -130,7 +130,10 @@ Public Class ChangePageLayoutDialog
     Private Sub cmbCustomLayoutNames_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCustomLayoutNames.ValueChanged
         ' Custom layouts are looked up under the manufacturer name "Custom".
         _selectedPageLayout = PredefinedPageLayouts.GetPageLayoutByManufacturerNameAndSKU("Custom", cmbCustomLayoutNames.Text)
-        If _selectedPageLayout Is Nothing Then Return
+        If _selectedPageLayout Is Nothing Then
+            cmdDone.Enabled = False
+            Return
+        End If
         lblCustomDescription.Text = SelectedPageLayout.CompleteDescription()
         NoteOrientation()
         ostCustomOrientation.CheckedIndex = 0  ' snap it to portrait whenever anything changes

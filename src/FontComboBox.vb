@@ -30,6 +30,7 @@ Public Class FontComboBox
     ''' <summary>Refresh the combo box's font name list.</summary>
     Public Sub RefreshFontList()
         Dim fontFamily As FontFamily
+        Me.cmbFontNames.Items.Clear()
         For Each fontFamily In System.Drawing.FontFamily.Families
             ' Regular must be available because MeasureItem and DrawItem build each item's Font in
             ' the default style, and that constructor fails for families without it.
@@ -37,8 +38,6 @@ Public Class FontComboBox
                 fontFamily.IsStyleAvailable(FontStyle.Bold) And _
                 fontFamily.IsStyleAvailable(FontStyle.Italic) And _
                 fontFamily.IsStyleAvailable(FontStyle.Underline)) Then
-                ' Items are appended without clearing, so each call adds every matching name
-                ' again.
                 Me.cmbFontNames.Items.Add(fontFamily.Name)
             End If
         Next fontFamily
@@ -61,7 +60,7 @@ Public Class FontComboBox
             Dim sizef As SizeF = g.MeasureString(sampleString, fontThis)
             Dim sizefForFontName As System.Drawing.SizeF = g.MeasureString(fontName, arialFont)
             ' The height is capped at 20 pixels further down.
-            e.ItemHeight = CInt(Math.Max(sizef.Height, sizefForFontName.Width))
+            e.ItemHeight = CInt(Math.Max(sizef.Height, sizefForFontName.Height))
             '
             'set the item width (below) to the width of the _FontName plus the
             'sample string
@@ -70,6 +69,8 @@ Public Class FontComboBox
             ' width.
             maxWidth = Math.Max(maxWidth, fontWidth)
             e.ItemHeight = Math.Min(e.ItemHeight, 20)
+            fontThis.Dispose()
+            g.Dispose()
         End If
     End Sub
 
@@ -83,22 +84,24 @@ Public Class FontComboBox
             If (e.State And DrawItemState.Focus) = 0 Then 'if current item does not have the focus
                 '
                 'erase and write item in Window colors
-                e.Graphics.FillRectangle(New SolidBrush(SystemColors.Window), e.Bounds)
-                e.Graphics.DrawString(fontName, arialFont, New SolidBrush(SystemColors.WindowText), _
+                e.Graphics.FillRectangle(SystemBrushes.Window, e.Bounds)
+                e.Graphics.DrawString(fontName, arialFont, SystemBrushes.WindowText, _
                                             e.Bounds.X * 2, e.Bounds.Y)
-                e.Graphics.DrawString(sampleString, fontThis, New SolidBrush(SystemColors.WindowText), _
+                e.Graphics.DrawString(sampleString, fontThis, SystemBrushes.WindowText, _
                                             e.Bounds.X * 2 + fontWidth, e.Bounds.Y)
                 '
             Else
                 '
                 'erase and write item in Selection colors
-                e.Graphics.FillRectangle(New SolidBrush(SystemColors.Highlight), e.Bounds)
-                e.Graphics.DrawString(fontName, arialFont, New SolidBrush(SystemColors.HighlightText), _
+                e.Graphics.FillRectangle(SystemBrushes.Highlight, e.Bounds)
+                e.Graphics.DrawString(fontName, arialFont, SystemBrushes.HighlightText, _
                                             e.Bounds.X * 2, e.Bounds.Y)
-                e.Graphics.DrawString(sampleString, fontThis, New SolidBrush(SystemColors.HighlightText), _
+                e.Graphics.DrawString(sampleString, fontThis, SystemBrushes.HighlightText, _
                                             e.Bounds.X * 2 + fontWidth, e.Bounds.Y)
                 '
             End If
+            fontThis.Dispose()
+            g.Dispose()
         End If
     End Sub
 

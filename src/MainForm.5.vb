@@ -235,6 +235,8 @@ Partial Public Class MainForm
 
     Private Sub sbrZoom_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles sbrZoom.Scroll
 
+        ' The bar takes the new value only after this event, so it is set here first.
+        sbrZoom.Value = e.NewValue
         RefreshPreviewForZoom()
 
     End Sub

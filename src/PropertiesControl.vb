@@ -90,7 +90,8 @@ Public Class PropertiesControl
 #Region "Helper methods"
     ''' <summary>
     ''' Hides every tab but leaves tbProperties.Visible as it was. After a mixed selection the
-    ''' control stays hidden until a single node type or an empty selection makes it visible again.
+    ''' control stays hidden until a single node type, an empty selection or a drawing tool's tip
+    ''' makes it visible again.
     ''' </summary>
     Private Sub HideAllPropertyTabs()
         Dim i As Int32
@@ -601,6 +602,8 @@ Public Class PropertiesControl
 
         HideAllPropertyTabs()
 
+        ' A mixed selection may have hidden the whole control.
+        tbProperties.Visible = True
         tbProperties.Tabs("Drawing Tip").Visible = True
         ' Also selecting the tab brings its page to the front.
         tbProperties.Tabs("Drawing Tip").Selected = True

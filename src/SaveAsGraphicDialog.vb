@@ -36,7 +36,7 @@ Public Class SaveAsGraphicDialog
             Return Me.txtFileName.Text
         End Get
         Set(ByVal value As String)
-            Me.txtFileName.Text = ""
+            Me.txtFileName.Text = value
         End Set
     End Property
 

@@ -170,7 +170,7 @@ Public Class ShadowPropertiesControl
         End Get
         Set(ByVal Value As Single)
             myShadowProperties.XOffset = Value
-            ' The offset text is written with the current culture's format, and CInt parses it
+            ' The offset text is written with the current culture's format, and CSng parses it
             ' back with the same culture.
             txtXOffset.Text = Value.ToString
         End Set
@@ -274,7 +274,13 @@ Public Class ShadowPropertiesControl
     ''' </summary>
     Private Sub txtXOffset_AfterExitEditMode(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtXOffset.AfterExitEditMode
         'store the shadow x offset
-        myShadowProperties.XOffset = CInt(txtXOffset.Text)
+        ' Text that is not a number leaves the offset as it was, and the box shows it again
+        ' (so in the three handlers below too).
+        If Not IsNumeric(txtXOffset.Text) Then
+            txtXOffset.Text = myShadowProperties.XOffset.ToString
+            Exit Sub
+        End If
+        myShadowProperties.XOffset = CSng(txtXOffset.Text)
 
         'fire shadow x offset changed
         Dim test As New PropertiesControl.PropertyChangedEventArgs
@@ -290,7 +296,11 @@ Public Class ShadowPropertiesControl
     ''' </summary>
     Private Sub txtYOffset_AfterExitEditMode(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtYOffset.AfterExitEditMode
         'store the shadow y offset
-        myShadowProperties.YOffset = CInt(txtYOffset.Text)
+        If Not IsNumeric(txtYOffset.Text) Then
+            txtYOffset.Text = myShadowProperties.YOffset.ToString
+            Exit Sub
+        End If
+        myShadowProperties.YOffset = CSng(txtYOffset.Text)
 
         'fire shadow y offset changed
         Dim test As New PropertiesControl.PropertyChangedEventArgs
@@ -307,7 +317,11 @@ Public Class ShadowPropertiesControl
         'make sure the user pressed enter
         If e.KeyChar = Chr(13) Then
             'store the shadow x offset
-            myShadowProperties.XOffset = CInt(txtXOffset.Text)
+            If Not IsNumeric(txtXOffset.Text) Then
+                txtXOffset.Text = myShadowProperties.XOffset.ToString
+                Exit Sub
+            End If
+            myShadowProperties.XOffset = CSng(txtXOffset.Text)
 
             'fire shadow x offset changed
             Dim test As New PropertiesControl.PropertyChangedEventArgs
@@ -324,7 +338,11 @@ Public Class ShadowPropertiesControl
         'make sure the user pressed enter
         If e.KeyChar = Chr(13) Then
             'store the shadow y offset
-            myShadowProperties.YOffset = CInt(txtYOffset.Text)
+            If Not IsNumeric(txtYOffset.Text) Then
+                txtYOffset.Text = myShadowProperties.YOffset.ToString
+                Exit Sub
+            End If
+            myShadowProperties.YOffset = CSng(txtYOffset.Text)
 
             'fire shadow y offset changed
             Dim test As New PropertiesControl.PropertyChangedEventArgs

@@ -72,9 +72,10 @@ Public Class StartupWizardDialog
     End Sub
 
     Private Sub cmbCardStocks_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbCardStocks.ValueChanged
-        If cmbManufacturers.Text Is Nothing Or cmbCardStocks.Text Is Nothing Then
+        ' An emptied card stock is no choice: a file or template picked earlier stays.
+        If cmbManufacturers.Text = "" Or cmbCardStocks.Text = "" Then
             _selectedPageLayout = Nothing
-            cmdDone.Enabled = False
+            cmdDone.Enabled = _fileToLoad.Length > 0
             Return
         End If
         _selectedPageLayout = myPredefinedPageLayouts.GetPageLayout(cmbManufacturers.Text, cmbCardStocks.Text)

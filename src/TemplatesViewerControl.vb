@@ -78,8 +78,8 @@ Public Class TemplatesViewerControl
 
     Private Sub tvwTemplates_AfterSelect(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTree.SelectEventArgs) Handles tvwTemplates.AfterSelect
         ' Category folders are the root nodes and only template files have a parent, so picking a
-        ' category leaves the preview and the event untouched.
-        If e.NewSelections.Item(0).Parent Is Nothing Then Return
+        ' category, like a selection that has become empty, leaves the preview and the event untouched.
+        If e.NewSelections.Count = 0 OrElse e.NewSelections.Item(0).Parent Is Nothing Then Return
 
         ' The designer starts the preview hidden until the first template is picked.
         Me.previewDiagram.Visible = True

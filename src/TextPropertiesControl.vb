@@ -423,9 +423,13 @@ Public Class TextPropertiesControl
     End Sub
 
     Private Sub txtFontSize_AfterExitEditMode(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFontSize.AfterExitEditMode
-        ' CType from String to Integer throws InvalidCastException on empty or non-numeric text
-        ' and rounds fractions to even, so "10.5" gives 10 and "11.5" gives 12. FontSize is a
-        ' Single but only ever receives whole numbers from this box.
+        ' Text that is not a number leaves the size as it was, and the box shows it again.
+        ' CType from String to Integer rounds fractions to even, so "10.5" gives 10 and "11.5"
+        ' gives 12. FontSize is a Single but only ever receives whole numbers from this box.
+        If Not IsNumeric(txtFontSize.Text) Then
+            txtFontSize.Text = myTextProperties.FontSize.ToString
+            Exit Sub
+        End If
         myTextProperties.FontSize = CType(txtFontSize.Text, Integer)
 
         Dim nodeChangedArgs As New PropertiesControl.PropertyChangedEventArgs()
@@ -455,8 +459,12 @@ Public Class TextPropertiesControl
 
     Private Sub txtFontSize_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFontSize.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
-            ' Same conversion as on leaving edit mode. Enter and leaving the box are separate
-            ' paths, and each one reports the size.
+            ' Same check and conversion as on leaving edit mode. Enter and leaving the box are
+            ' separate paths, and each one reports the size.
+            If Not IsNumeric(txtFontSize.Text) Then
+                txtFontSize.Text = myTextProperties.FontSize.ToString
+                Exit Sub
+            End If
             myTextProperties.FontSize = CType(txtFontSize.Text, Integer)
             Dim nodeChangedArgs As New PropertiesControl.PropertyChangedEventArgs()
             nodeChangedArgs.PropertyName = "FontSize"

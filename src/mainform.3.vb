@@ -40,6 +40,7 @@ Partial Public Class MainForm
         ' before the wizard.
         Dim myDisclaimer As New BuyNowDialog
         myDisclaimer.ShowDialog()
+        myDisclaimer.Dispose()
 
         'Set up the recent file collection
         myRecentFileCollection = New RecentFileCollection(toolbarManager)
@@ -158,6 +159,7 @@ Partial Public Class MainForm
         Dim returnValue As DialogResult
         returnValue = myDialog.ShowDialog
         If returnValue = DialogResult.Cancel Then
+            myDialog.Dispose()
             If allowExit Then
                 Application.Exit()
             End If
@@ -188,6 +190,7 @@ Partial Public Class MainForm
         ' Runs on every path that gets past Cancel, so a card that was just opened or created
         ' never starts out marked as changed.
         BusinessCardDesigner.SetModifiedFlag(False)
+        myDialog.Dispose()
     End Sub
     ''' <summary>
     ''' On any exception the user sees a message and the method returns before the preview and

@@ -39,6 +39,11 @@ Public Class DialogTests
             stocks.Value = "8371 - Ink Jet Business Cards, White"
             Assert.Equal(0, orientation.CheckedIndex)
             Assert.Equal(PageLayout.OrientationValue.Portrait, dlg.SelectedPageLayout.Orientation)
+
+            ' A custom layout name that is not found leaves no layout to return, and Done off.
+            Find(Of UltraComboEditor)(dlg, "cmbCustomLayoutNames").Text = "No such layout"
+            Assert.Null(dlg.SelectedPageLayout)
+            Assert.False(Find(Of Control)(dlg, "cmdDone").Enabled)
         End Using
     End Sub
 

@@ -455,6 +455,21 @@ Public Class MainFormTests
                     Thread.Sleep(50)
                 Next
                 Assert.Equal({"Address Line 1"}, Diagram(form).Model.Nodes.OfType(Of TextNode)().Select(Function(t) t.Text).ToArray())
+
+                ' Zoomed in, a row dropped by the right edge keeps the height it was dropped at, and one
+                ' dropped by the bottom edge the place across; each is moved just inside the card.
+                Find(Of Button)(Designer(form), "cmdZoomIn").PerformClick()
+                Dim zoom As Single = Diagram(form).View.Magnification.Width / 100.0F
+                Assert.NotEqual(1.0F, zoom)
+                Dim model As Model = Diagram(form).Model
+                For Each dropAt In {New PointF(model.Width - 4, 60), New PointF(60, model.Height - 4)}
+                    Dim screenPoint As Point = Diagram(form).PointToScreen(Point.Round(Diagram(form).View.ViewToDeviceF(New PointF(dropAt.X * zoom, dropAt.Y * zoom))))
+                    GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Diagram(form), {New DragEventArgs(New DataObject(row), 0, screenPoint.X, screenPoint.Y, DragDropEffects.All, DragDropEffects.Copy)})
+                    Dim dropped As TextNode = model.Nodes.OfType(Of TextNode)().Last()
+                    Dim byRightEdge As Boolean = dropAt.Y = 60
+                    Assert.InRange(If(byRightEdge, dropped.Location.Y, dropped.Location.X), 59, 61)
+                    Assert.InRange(If(byRightEdge, dropped.Location.X + dropped.Width, dropped.Location.Y + dropped.Height), If(byRightEdge, model.Width, model.Height) - 3, If(byRightEdge, model.Width, model.Height))
+                Next
             End Sub)
     End Sub
 
