@@ -154,6 +154,16 @@ Public Class DesignerTests
         End Using
     End Sub
 
+    ''' <summary>Text put in a panel's box, then Enter pressed in it or the box left.</summary>
+    Private Shared Sub TypeInto(ByVal box As Control, ByVal text As String, ByVal pressEnter As Boolean)
+        box.Text = text
+        If pressEnter Then
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(ChrW(13))})
+        Else
+            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+        End If
+    End Sub
+
     <Fact>
     Public Sub APanelsStyleChangeReachesTheSelectedNodesAndIsUndone()
         Using form As New Form()
@@ -175,40 +185,19 @@ Public Class DesignerTests
             designer.Undo()
             Assert.Equal(1.0F, first.LineStyle.LineWidth)
             Assert.Equal(1.0F, second.LineStyle.LineWidth)
-        End Using
-    End Sub
 
-    ''' <summary>Text put in a panel's box, then Enter pressed in it or the box left.</summary>
-    Private Shared Sub TypeInto(ByVal box As Control, ByVal text As String, ByVal pressEnter As Boolean)
-        box.Text = text
-        If pressEnter Then
-            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(ChrW(13))})
-        Else
-            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
-        End If
-    End Sub
-
-    <Fact>
-    Public Sub TheShadowOffsetAndFontSizeBoxesTakeANumberAndGiveOtherTextBackTheValueKept()
-        Using form As New Form()
-            Dim designer As BusinessCardDesigner = NewDesigner(form)
-            Dim properties As New PropertiesControl()
-            form.Controls.Add(properties)
-            AddHandler designer.SelectionChanged, Sub(s, e) properties.ShowPropertiesOnNodeSelect(e)
-            AddHandler properties.NodePropertyChanged, Sub(s, e) designer.ChangeNodeProperty(e)
-
-            Dim rect = AddRectangle(designer, 10, 10, 40, 20)
-            SelectOnly(designer, rect)
+            ' A number typed into a box reaches the shape; other text leaves it, and the box shows the value kept.
+            SelectOnly(designer, first)
             TypeInto(properties.Controls.Find("txtXOffset", True)(0), "9", False)
-            Assert.Equal(9.0F, rect.ShadowStyle.OffsetX)
+            Assert.Equal(9.0F, first.ShadowStyle.OffsetX)
             For Each name In {"txtXOffset", "txtYOffset"}
                 Dim box As Control = properties.Controls.Find(name, True)(0)
                 For Each pressEnter In {False, True}
                     TypeInto(box, If(pressEnter, "six", ""), pressEnter)
                 Next
-                Assert.Equal(If(name = "txtXOffset", "9", rect.ShadowStyle.OffsetY.ToString()), box.Text)
+                Assert.Equal(If(name = "txtXOffset", "9", first.ShadowStyle.OffsetY.ToString()), box.Text)
             Next
-            Assert.Equal(9.0F, rect.ShadowStyle.OffsetX)
+            Assert.Equal(9.0F, first.ShadowStyle.OffsetX)
 
             Dim text = AddNode(designer, New TextNode("Text"))
             SelectOnly(designer, text)
