@@ -55,7 +55,7 @@ Public Class FontComboBox
         If (e.Index > -1) Then
             Dim fontName As String = cmbFontNames.Items(e.Index).ToString
             Dim fontThis As New Font(fontName, defaultFontSize)
-            Dim g As Graphics = Me.CreateGraphics()
+            Dim g As Graphics = e.Graphics
             'set height based on sample string
             Dim sizef As SizeF = g.MeasureString(sampleString, fontThis)
             Dim sizefForFontName As System.Drawing.SizeF = g.MeasureString(fontName, arialFont)
@@ -70,7 +70,6 @@ Public Class FontComboBox
             maxWidth = Math.Max(maxWidth, fontWidth)
             e.ItemHeight = Math.Min(e.ItemHeight, 20)
             fontThis.Dispose()
-            g.Dispose()
         End If
     End Sub
 
@@ -78,7 +77,7 @@ Public Class FontComboBox
         If (e.Index > -1) Then
             Dim fontName As String = cmbFontNames.Items(e.Index).ToString
             Dim fontThis As New Font(cmbFontNames.Items(e.Index).ToString, defaultFontSize)
-            Dim g As Graphics = Me.CreateGraphics()
+            Dim g As Graphics = e.Graphics
             Dim fontWidth As Int32 = CInt(g.MeasureString(fontName, arialFont).Width)
             ' The Focus flag, not Selected, decides when highlight colours are used.
             If (e.State And DrawItemState.Focus) = 0 Then 'if current item does not have the focus
@@ -101,7 +100,6 @@ Public Class FontComboBox
                 '
             End If
             fontThis.Dispose()
-            g.Dispose()
         End If
     End Sub
 
