@@ -241,7 +241,7 @@ Public Class BusinessCardDesigner
 
 	Private Sub cmdZoomOut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdZoomOut.Click
 		Dim zlValue As Integer = Me.sbrZoom.Value
-		zlValue -= 25
+		zlValue -= GlobalDefinitions.ZOOM_LARGE_CHANGE
 		If zlValue < Me.sbrZoom.Minimum Then
 			zlValue = Me.sbrZoom.Minimum
 		End If
@@ -262,7 +262,7 @@ Public Class BusinessCardDesigner
 
 	Private Sub cmdZoomIn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdZoomIn.Click
 		Dim zlValue As Integer = Me.sbrZoom.Value
-		zlValue += 25
+		zlValue += GlobalDefinitions.ZOOM_LARGE_CHANGE
 		If zlValue > Me.sbrZoom.Maximum Then
 			zlValue = Me.sbrZoom.Maximum
 		End If

@@ -83,7 +83,7 @@ Partial Public Class MainForm
         cardPrintIndex = 0
         If Not _printCardBitmap Is Nothing Then _printCardBitmap.Dispose()
 
-        _printCardBitmap = BusinessCardDesigner.CardAsBitmap(96, True)
+        _printCardBitmap = BusinessCardDesigner.CardAsBitmap(GlobalDefinitions.SCREEN_DPI, True)
 
         ' InvalidatePreview discards the pages already generated. Without it, Refresh would
         ' repaint the old pages.
@@ -249,7 +249,7 @@ Partial Public Class MainForm
         Dim newValue As Integer
 
         newValue = sbrZoom.Value
-        newValue -= 25
+        newValue -= GlobalDefinitions.ZOOM_LARGE_CHANGE
         If newValue < sbrZoom.Minimum Then newValue = sbrZoom.Minimum
         sbrZoom.Value = newValue
 
@@ -265,7 +265,7 @@ Partial Public Class MainForm
         Dim newValue As Integer
 
         newValue = sbrZoom.Value
-        newValue += 25
+        newValue += GlobalDefinitions.ZOOM_LARGE_CHANGE
         If newValue > sbrZoom.Maximum Then newValue = sbrZoom.Maximum
         sbrZoom.Value = newValue
 

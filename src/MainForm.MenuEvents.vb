@@ -408,7 +408,7 @@ Partial Public Class MainForm
         If inPrintPreviewMode Then
             ' In preview, no pages are added once more than 49 slots have been counted, whatever
             ' the requested range. With 10 slots a page, preview stops after page 5 (index 50).
-            If cardPrintIndex > 49 Then
+            If cardPrintIndex >= GlobalDefinitions.MAX_PREVIEW_CARDS Then
                 e.HasMorePages = False
             Else
                 If cardPrintIndex < (CInt(txtStartCard.Value) + CInt(txtNumberOfCards.Value) - 1) Then

@@ -229,7 +229,7 @@ Partial Public Class MainForm
 
         'Let the  text boxes we have know, that the pagelayout has changed
         'Change the max values that the printing numbers are limited to.
-        Me.txtNumberOfCards.MaxValue = 1000
+        Me.txtNumberOfCards.MaxValue = GlobalDefinitions.MAX_PRINTABLE_CARDS
         Me.txtNumberOfCards.Value = pageLayoutToUse.NumberAcross * pageLayoutToUse.NumberDown
         Me.txtStartCard.MaxValue = pageLayoutToUse.NumberAcross * pageLayoutToUse.NumberDown
 

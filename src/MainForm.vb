@@ -77,7 +77,7 @@ Partial Public Class MainForm
 	''' <summary>
 	''' The card count may run from 1 to 1000.
 	''' </summary>
-	Dim numberOfCardsMaximum As Integer = 1000
+	Dim numberOfCardsMaximum As Integer = GlobalDefinitions.MAX_PRINTABLE_CARDS
 
 	''' <summary>
 	''' Starts at zero, before the first card.

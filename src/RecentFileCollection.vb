@@ -2,8 +2,8 @@ Imports Infragistics.Win.UltraWinToolbars
 Public Class RecentFileCollection
 
   Private RecentFilesPopup As PopupMenuTool
-  Private RecentFileButtonTools(7) As ToolBase
-  Private recentFiles(7) As String
+  Private RecentFileButtonTools(GlobalDefinitions.RECENT_FILES_COUNT - 1) As ToolBase
+  Private recentFiles(GlobalDefinitions.RECENT_FILES_COUNT - 1) As String
 
   ''' <summary>
   ''' The popup starts empty. RefreshRecentFilesPopup must be called to show the loaded files.
@@ -35,7 +35,7 @@ Public Class RecentFileCollection
   Private Sub Load()
 
     Dim i As Integer
-    For i = 0 To 7
+    For i = 0 To GlobalDefinitions.RECENT_FILES_COUNT - 1
       ' An empty string marks an unused slot, and the refresh skips it.
       recentFiles(i) = theXmlSettings.GetSetting("BRITEREX Business Card Creator", _
                                                 "Application Settings", _
@@ -56,7 +56,7 @@ Public Class RecentFileCollection
 
     'check if file is in the list on a lower item
     Dim i As Integer
-    For i = 1 To 7
+    For i = 1 To GlobalDefinitions.RECENT_FILES_COUNT - 1
       ' Matching ignores case. If the file is found in slot 3, slots 0-2 shift into 1-3 over the
       ' old copy, and slots 4-7 stay as they are.
       If recentFiles(i).ToLower = FileNameWithPath.ToLower Then
@@ -66,7 +66,7 @@ Public Class RecentFileCollection
         'put this one at the beginning
         recentFiles(0) = FileNameWithPath
         'save files and refresh popup menu
-        For j As Integer = 0 To 7
+        For j As Integer = 0 To GlobalDefinitions.RECENT_FILES_COUNT - 1
           theXmlSettings.SaveSetting("BRITEREX Business Card Creator", _
                                     "Application Settings", _
                                     "recentfile" & j.ToString, _
@@ -83,7 +83,7 @@ Public Class RecentFileCollection
     recentFiles(0) = FileNameWithPath
 
     'save files
-    For i = 0 To 7
+    For i = 0 To GlobalDefinitions.RECENT_FILES_COUNT - 1
       theXmlSettings.SaveSetting("BRITEREX Business Card Creator", _
                                 "Application Settings", _
                                 "recentfile" & i.ToString, _
@@ -103,7 +103,7 @@ Public Class RecentFileCollection
     Dim i As Integer
     Dim bt As ButtonTool
     'first clear out all the possible button tools
-    For i = 0 To 7
+    For i = 0 To GlobalDefinitions.RECENT_FILES_COUNT - 1
       ' The same "recentfile" keys are created again below, so the old buttons are taken out of
       ' the manager first.
       If toolbarManager.Tools.Contains(RecentFileButtonTools(i)) Then
@@ -113,7 +113,7 @@ Public Class RecentFileCollection
 
     'then loop through creating the tools that we want and populating the popup collection
     'and toolbar collection.
-    For i = 0 To 7
+    For i = 0 To GlobalDefinitions.RECENT_FILES_COUNT - 1
       If recentFiles(i) <> "" Then
         bt = New ButtonTool("recentfile" & i.ToString)
         bt.SharedProps.Caption = recentFiles(i)
