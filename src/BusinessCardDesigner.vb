@@ -324,8 +324,7 @@ Public Class BusinessCardDesigner
 	Public Sub OpenBusinessCardFromFile(ByVal fileName As String)
 		Me.businessCardDiagram.LoadBinary(fileName)
 
-		Dim pageLayoutFromFile As New PageLayout
-		pageLayoutFromFile = Me.myPredefinedPageLayouts.GetPageLayoutByManufacturerNameAndSKU(CType(Me.businessCardDiagram.Model, BusinessCardModelClass).ManufacturerName, CType(Me.businessCardDiagram.Model, BusinessCardModelClass).ProductSKU)
+		Dim pageLayoutFromFile As PageLayout = Me.myPredefinedPageLayouts.GetPageLayoutByManufacturerNameAndSKU(CType(Me.businessCardDiagram.Model, BusinessCardModelClass).ManufacturerName, CType(Me.businessCardDiagram.Model, BusinessCardModelClass).ProductSKU)
 		pageLayoutFromFile.Orientation = CType(Me.businessCardDiagram.Model, BusinessCardModelClass).Orientation
 		Me.CurrentPageLayout = pageLayoutFromFile
 
@@ -669,7 +668,7 @@ Public Class BusinessCardDesigner
 		cmd.Location = Me.businessCardDiagram.View.ViewToDeviceF(pointToInsertAt)
 		Me.businessCardDiagram.Controller.ExecuteCommand(cmd)
 
-		Dim theFilledShape As FilledShape = CType(symbolToInsert, Symbol).GetChild(0)
+		Dim theFilledShape As FilledShape = symbolToInsert.GetChild(0)
 		GlobalDefinitions.TheDrawingDefaults.SetFilledShapeDefaults(theFilledShape)
 
 		Me.businessCardDiagram.SelectionList.Clear()

@@ -64,7 +64,7 @@ Public Class FontComboBox
             '
             'set the item width (below) to the width of the _FontName plus the
             'sample string
-            fontWidth = CType(CType(sizef.Width + sizefForFontName.Width, Single), Int32)
+            fontWidth = CType(sizef.Width + sizefForFontName.Width, Int32)
             ' maxWidth only grows, and only items measured so far count toward the drop-down
             ' width.
             maxWidth = Math.Max(maxWidth, fontWidth)
@@ -77,8 +77,7 @@ Public Class FontComboBox
         If (e.Index > -1) Then
             Dim fontName As String = cmbFontNames.Items(e.Index).ToString
             Dim fontThis As New Font(cmbFontNames.Items(e.Index).ToString, defaultFontSize)
-            Dim g As Graphics = e.Graphics
-            Dim fontWidth As Int32 = CInt(g.MeasureString(fontName, arialFont).Width)
+            Dim fontWidth As Int32 = CInt(e.Graphics.MeasureString(fontName, arialFont).Width)
             ' The Focus flag, not Selected, decides when highlight colours are used.
             If (e.State And DrawItemState.Focus) = 0 Then 'if current item does not have the focus
                 '

@@ -273,8 +273,6 @@ Partial Public Class MainForm
 
     End Sub
     Private Sub cmdZoomActualSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZoomActualSize.Click
-        Dim newValue As Integer
-
         sbrZoom.Value = 100
         RefreshPreviewForZoom()
     End Sub
@@ -293,8 +291,6 @@ Partial Public Class MainForm
 
 #Region "Ultrabar events and Methods"
     Private Sub toolbarManager_ToolClick(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) Handles toolbarManager.ToolClick
-        Dim theFile As String
-
         ' Only tools whose key starts with "recentfile" are recent-file entries. Their caption
         ' holds the file name to open.
         If e.Tool.Key.StartsWith("recentfile") Then
@@ -307,8 +303,7 @@ Partial Public Class MainForm
                 End If
             End If
 
-            theFile = e.Tool.CaptionResolved
-            If Not OpenBusinessCard(theFile) Then Exit Sub
+            If Not OpenBusinessCard(e.Tool.CaptionResolved) Then Exit Sub
             SetPageLayout(BusinessCardDesigner.CurrentPageLayout)
             currentFileName = e.Tool.CaptionResolved
             Me.Text = "BRITEREX Business Card Creator - " & currentFileName

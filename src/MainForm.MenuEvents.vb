@@ -18,13 +18,10 @@ Partial Public Class MainForm
 #Region "File Menu"
 
     Private Sub mnuFileOpen_Click(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs)
-        Dim RetVal As Windows.Forms.DialogResult
-
 
         If BusinessCardDesigner.IsCardModified Then
             ' Button2 (No) is the default, so pressing Enter keeps the unsaved card.
-            RetVal = MessageBox.Show("You have not saved the current Business Card. Do you want to open a new Card without saving?", "Save Changes", MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2)
-            If RetVal = Windows.Forms.DialogResult.No Then Return
+            If MessageBox.Show("You have not saved the current Business Card. Do you want to open a new Card without saving?", "Save Changes", MessageBoxButtons.YesNo, MessageBoxIcon.None, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Return
         End If
 
         Dim myDialog As New OpenFileDialog
@@ -504,10 +501,7 @@ Partial Public Class MainForm
     ''' The cases must match the tool Key strings exactly. Any key not listed clears the panel.
     ''' </summary>
     Private Sub showStatusHelp(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolEventArgs)
-        Dim myToolKey As String
-        myToolKey = e.Tool.Key
-
-        Select Case myToolKey
+        Select Case e.Tool.Key
             Case "New"
                 statusBar.Panels(0).Text = "Create a new business card based on the currently selected Card Stock."
             Case "Open"

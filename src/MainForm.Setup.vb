@@ -156,9 +156,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub ShowBusinessCardWizard(ByVal allowExit As Boolean)
         Dim myDialog As New StartupWizardDialog
-        Dim returnValue As DialogResult
-        returnValue = myDialog.ShowDialog
-        If returnValue = DialogResult.Cancel Then
+        If myDialog.ShowDialog = DialogResult.Cancel Then
             myDialog.Dispose()
             If allowExit Then
                 Application.Exit()
@@ -169,11 +167,10 @@ Partial Public Class MainForm
         ' layout then comes from the opened file, so SetPageLayout runs only after
         ' OpenBusinessCard.
         If myDialog.SelectedPageLayout Is Nothing Then
-            Dim filename As String = myDialog.FileToLoad
             ' A ".abct" file is opened as a starting point: currentFileName stays empty, so
             ' the card is not tied to that file. OpenBusinessCard also keeps it off the
             ' recent-file list.
-            If filename.EndsWith(".abct") Then
+            If myDialog.FileToLoad.EndsWith(".abct") Then
                 currentFileName = ""
                 OpenBusinessCard(myDialog.FileToLoad)
                 SetPageLayout(Me.BusinessCardDesigner.CurrentPageLayout)

@@ -227,8 +227,7 @@ Public Class PageLayout
         End Select
 
         ' NumberAcross times NumberDown is the total number of cards on one sheet.
-        returnValue = returnValue & "/" & CType(NumberAcross * NumberDown, _
-            Integer).ToString & " cards"
+        returnValue = returnValue & "/" & (NumberAcross * NumberDown).ToString & " cards"
 
         returnValue = returnValue & "/" & Me.Description
 

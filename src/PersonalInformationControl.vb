@@ -212,11 +212,9 @@ Public Class PersonalInformationControl
             Next
 
             For Each column In tvwPersonalInformation.ColumnSettings.ColumnSets("Phone").Columns
-                Dim layoutInfo As Infragistics.Win.UltraWinTree.UltraTreeNodeLayoutInfo
-                layoutInfo = column.LayoutInfo
                 ' Phone columns get a 90 pixel minimum width before auto-sizing, so the resize
                 ' never makes them narrower than that.
-                layoutInfo.MinimumCellSize = New Size(90, 0)
+                column.LayoutInfo.MinimumCellSize = New Size(90, 0)
                 column.PerformAutoResize()
             Next
 

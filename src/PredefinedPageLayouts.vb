@@ -366,7 +366,6 @@ Public Class PredefinedPageLayouts
 
 
         '-----create custom page layouts -----
-        Dim countCustom As Integer = 0
         dbCommand = New OleDbCommand("SELECT * FROM pageLayoutsCustom " + _
             "ORDER BY manufacturerName ASC, productSKU ASC;", dbConnection)
 
@@ -439,7 +438,6 @@ Public Class PredefinedPageLayouts
             Me.PredefinedPageLayouts(index) = tempPageLayout
 
             index = index + 1
-            countCustom += 1
         Loop
 
         dbReader.Close()

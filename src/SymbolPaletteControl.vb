@@ -23,8 +23,7 @@ Partial Public Class SymbolPaletteControl
     End Sub
 
 	Private Sub LoadSymbols()
-		Dim symbolsDir As String = Application.StartupPath
-		Dim SymbolPalettesDirectory As String = symbolsDir + "\Palettes\"
+		Dim SymbolPalettesDirectory As String = Application.StartupPath + "\Palettes\"
 		LoadSymbolPalette(0, SymbolPalettesDirectory & "basicShapes.edp", "Basic")
 		LoadSymbolPalette(1, SymbolPalettesDirectory & "shadowedShapes.edp", "Shadowed")
 		LoadSymbolPalette(2, SymbolPalettesDirectory & "arrows.edp", "Arrows")

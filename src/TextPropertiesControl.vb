@@ -372,8 +372,7 @@ Public Class TextPropertiesControl
         If chkBold.Checked Then
             ' A new FontStyle is 0, so this resets retVal to 0 before Bold is OR-ed in. Because
             ' Bold is tested first, no other flag is lost.
-            Dim fsTemp As New System.Drawing.FontStyle()
-            retVal = fsTemp
+            retVal = New System.Drawing.FontStyle()
             retVal = retVal Or FontStyle.Bold
         End If
 
