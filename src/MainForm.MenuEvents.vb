@@ -178,7 +178,7 @@ Partial Public Class MainForm
                 ' The printer is stored as the default only when Print returned without an
                 ' exception.
                 TheXmlSettings.SaveSetting("BRITEREX Business Card Creator", "Application Settings", "defaultprinter", cmbInstalledPrinters.Text)
-            Catch urvex As InvalidPrinterException
+            Catch ex As InvalidPrinterException
                 MessageBox.Show("Please select a valid printer. Make sure that you select a printer from the list and that you do not choose a special printer like a FAX or Image Printer.", "Invalid printer chosen", MessageBoxButtons.OK)
             End Try
 
@@ -443,7 +443,7 @@ Partial Public Class MainForm
             Case PageLayout.PaperTypeValue.Letter
                 e.PageSettings.PaperSize = letterPaperSize
             Case PageLayout.PaperTypeValue.A4
-                e.PageSettings.PaperSize = A4PAperSize
+                e.PageSettings.PaperSize = a4PaperSize
         End Select
 
     End Sub

@@ -67,7 +67,7 @@ Partial Public Class MainForm
                 letterPaperSize = thePaperSize
             End If
             If thePaperSize.PaperName.ToLower.IndexOf("a4") = 0 Then
-                A4PAperSize = thePaperSize
+                a4PaperSize = thePaperSize
             End If
         Next
 

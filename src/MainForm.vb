@@ -95,7 +95,7 @@ Partial Public Class MainForm
 #Region "Variables and constants holding the standard Paper Sizes"
 
 	Private letterPaperSize As Printing.PaperSize
-	Private A4PAperSize As Printing.PaperSize
+	Private a4PaperSize As Printing.PaperSize
 #End Region
 
 	''' <summary>

@@ -366,7 +366,7 @@ Public Class PropertiesControl
 
     End Sub
 
-    Private Sub ChangeFilledShapeShadowProperties(ByVal FilledShapes As Syncfusion.Windows.Forms.Diagram.NodeCollection, ByVal newStyle As ShadowPropertiesControl.ShadowPropertiesClass)
+    Private Sub ChangeFilledShapeShadowProperties(ByVal FilledShapes As Syncfusion.Windows.Forms.Diagram.NodeCollection, ByVal newShadow As ShadowPropertiesControl.ShadowPropertiesClass)
         Dim i As Int32
         Dim f As Syncfusion.Windows.Forms.Diagram.FilledShape
 
@@ -380,12 +380,12 @@ Public Class PropertiesControl
 
             With f
 
-                .ShadowStyle.Visible = newStyle.Show
-                .ShadowStyle.Color = newStyle.Color
+                .ShadowStyle.Visible = newShadow.Show
+                .ShadowStyle.Color = newShadow.Color
 
-                .ShadowStyle.AlphaFactor = newStyle.Transparency
-                .ShadowStyle.OffsetX = newStyle.XOffset
-                .ShadowStyle.OffsetY = newStyle.YOffset
+                .ShadowStyle.AlphaFactor = newShadow.Transparency
+                .ShadowStyle.OffsetX = newShadow.XOffset
+                .ShadowStyle.OffsetY = newShadow.YOffset
             End With
 
         Next i

@@ -237,11 +237,11 @@ Public Class ShadowPropertiesControl
         EnableShadowPropertyFields(chkShowShadow.Checked)
 
         'fire shadow visible changed
-        Dim test As New PropertiesControl.PropertyChangedEventArgs
+        Dim newNodeEventArgs As New PropertiesControl.PropertyChangedEventArgs
         ' The host matches on this property name string, so it must not be changed here alone.
-        test.PropertyName = "ShadowVisible"
-        test.PropertyValue = myShadowProperties.Show
-        RaiseEvent NodePropertyChanged(sender, test)
+        newNodeEventArgs.PropertyName = "ShadowVisible"
+        newNodeEventArgs.PropertyValue = myShadowProperties.Show
+        RaiseEvent NodePropertyChanged(sender, newNodeEventArgs)
     End Sub
 
     ''' <summary>
@@ -263,10 +263,10 @@ Public Class ShadowPropertiesControl
         Me.myShadowProperties.Color = cpkShadowColor.Color
 
         'fire shadow color changed
-        Dim test As New PropertiesControl.PropertyChangedEventArgs
-        test.PropertyName = "ShadowColor"
-        test.PropertyValue = myShadowProperties.Color
-        RaiseEvent NodePropertyChanged(sender, test)
+        Dim newNodeEventArgs As New PropertiesControl.PropertyChangedEventArgs
+        newNodeEventArgs.PropertyName = "ShadowColor"
+        newNodeEventArgs.PropertyValue = myShadowProperties.Color
+        RaiseEvent NodePropertyChanged(sender, newNodeEventArgs)
     End Sub
 
     ''' <summary>
@@ -283,12 +283,12 @@ Public Class ShadowPropertiesControl
         myShadowProperties.XOffset = CSng(txtXOffset.Text)
 
         'fire shadow x offset changed
-        Dim test As New PropertiesControl.PropertyChangedEventArgs
+        Dim newNodeEventArgs As New PropertiesControl.PropertyChangedEventArgs
         ' The host matches on this exact string. Pressing Enter and then leaving the editor raises
         ' this event twice with the same value.
-        test.PropertyName = "ShadowOffsetX"
-        test.PropertyValue = myShadowProperties.XOffset
-        RaiseEvent NodePropertyChanged(sender, test)
+        newNodeEventArgs.PropertyName = "ShadowOffsetX"
+        newNodeEventArgs.PropertyValue = myShadowProperties.XOffset
+        RaiseEvent NodePropertyChanged(sender, newNodeEventArgs)
     End Sub
 
     ''' <summary>
@@ -303,10 +303,10 @@ Public Class ShadowPropertiesControl
         myShadowProperties.YOffset = CSng(txtYOffset.Text)
 
         'fire shadow y offset changed
-        Dim test As New PropertiesControl.PropertyChangedEventArgs
-        test.PropertyName = "ShadowOffsetY"
-        test.PropertyValue = myShadowProperties.YOffset
-        RaiseEvent NodePropertyChanged(sender, test)
+        Dim newNodeEventArgs As New PropertiesControl.PropertyChangedEventArgs
+        newNodeEventArgs.PropertyName = "ShadowOffsetY"
+        newNodeEventArgs.PropertyValue = myShadowProperties.YOffset
+        RaiseEvent NodePropertyChanged(sender, newNodeEventArgs)
 
     End Sub
 
@@ -324,10 +324,10 @@ Public Class ShadowPropertiesControl
             myShadowProperties.XOffset = CSng(txtXOffset.Text)
 
             'fire shadow x offset changed
-            Dim test As New PropertiesControl.PropertyChangedEventArgs
-            test.PropertyName = "ShadowOffsetX"
-            test.PropertyValue = myShadowProperties.XOffset
-            RaiseEvent NodePropertyChanged(sender, test)
+            Dim newNodeEventArgs As New PropertiesControl.PropertyChangedEventArgs
+            newNodeEventArgs.PropertyName = "ShadowOffsetX"
+            newNodeEventArgs.PropertyValue = myShadowProperties.XOffset
+            RaiseEvent NodePropertyChanged(sender, newNodeEventArgs)
         End If
     End Sub
 
@@ -345,10 +345,10 @@ Public Class ShadowPropertiesControl
             myShadowProperties.YOffset = CSng(txtYOffset.Text)
 
             'fire shadow y offset changed
-            Dim test As New PropertiesControl.PropertyChangedEventArgs
-            test.PropertyName = "ShadowOffsetY"
-            test.PropertyValue = myShadowProperties.YOffset
-            RaiseEvent NodePropertyChanged(sender, test)
+            Dim newNodeEventArgs As New PropertiesControl.PropertyChangedEventArgs
+            newNodeEventArgs.PropertyName = "ShadowOffsetY"
+            newNodeEventArgs.PropertyValue = myShadowProperties.YOffset
+            RaiseEvent NodePropertyChanged(sender, newNodeEventArgs)
         End If
     End Sub
 End Class

@@ -33,10 +33,10 @@ Partial Public Class SymbolPaletteControl
 
 	Sub LoadSymbolPalette(ByVal paletteIndex As Integer, ByVal filename As String, ByVal paletteName As String)
 
-		Dim fe As FileStream = Nothing
+		Dim paletteStream As FileStream = Nothing
 		' Read existing palette
 		If (File.Exists(filename)) Then
-			fe = New FileStream(filename, FileMode.Open, FileAccess.Read)
+			paletteStream = New FileStream(filename, FileMode.Open, FileAccess.Read)
 			Dim sf As SoapFormatter = New SoapFormatter
 
 			sf.Binder = AppStateSerializer.CustomBinder
@@ -49,7 +49,7 @@ Partial Public Class SymbolPaletteControl
 				' detached in Finally, so it never stays on the app domain.
 				AddHandler AppDomain.CurrentDomain.AssemblyResolve, AddressOf Syncfusion.DiagramBaseAssembly.AssemblyResolver
 
-				mySymbolPalettes(paletteIndex) = DirectCast(sf.Deserialize(fe), SymbolPalette)
+				mySymbolPalettes(paletteIndex) = DirectCast(sf.Deserialize(paletteStream), SymbolPalette)
 				mySymbolPalettes(paletteIndex).Name = paletteName
 			Catch ex As Exception
 				MessageBox.Show(ex.Message)
@@ -57,7 +57,7 @@ Partial Public Class SymbolPaletteControl
 				' load.
 				mySymbolPalettes(paletteIndex) = Nothing
 			Finally
-				fe.Close()
+				paletteStream.Close()
 				RemoveHandler AppDomain.CurrentDomain.AssemblyResolve, AddressOf Syncfusion.DiagramBaseAssembly.AssemblyResolver
 			End Try
 		End If

@@ -26,8 +26,8 @@ Partial Public Class TextBackgroundPropertiesControl
             End Set
         End Property
 
-        Public Sub New(ByVal newStyleProperties As TextBackgroundPropertiesClass)
-            Me.TextBackgroundProperties = newStyleProperties
+        Public Sub New(ByVal newTextBackgroundProperties As TextBackgroundPropertiesClass)
+            Me.TextBackgroundProperties = newTextBackgroundProperties
         End Sub
     End Class
 

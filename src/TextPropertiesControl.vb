@@ -145,8 +145,8 @@ Public Class TextPropertiesControl
     Public Class TextPropertyChangedEventArgs
         Inherits System.EventArgs
 
-        Public Sub New(ByVal newStyleProperties As TextPropertiesClass)
-            Me.TextProperties = newStyleProperties
+        Public Sub New(ByVal newTextProperties As TextPropertiesClass)
+            Me.TextProperties = newTextProperties
         End Sub
 
         Private _textProperties As TextPropertiesClass
@@ -389,7 +389,7 @@ Public Class TextPropertiesControl
 
 #End Region
 
-#Region " cwBase Change Events "
+#Region " Control Change Events "
 
     Private Sub chkBold_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkBold.CheckedChanged
         ' Updated before GetFontStyleValue runs, although that function reads the check boxes
