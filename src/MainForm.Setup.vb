@@ -119,7 +119,7 @@ Partial Public Class MainForm
         End If
 
         'Populate the pagelayout levels
-        Properties.SePredefinedPageLayouts(BusinessCardDesigner.PredefinedPageLayouts)
+        Properties.SetPredefinedPageLayouts(BusinessCardDesigner.PredefinedPageLayouts)
         'Setup the page layout used for the predefined cards layout
 
 

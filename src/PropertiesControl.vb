@@ -653,7 +653,7 @@ Public Class PropertiesControl
 
     End Sub
 
-    Public Sub SePredefinedPageLayouts(ByVal predefinedPageLayoutsToUse As PredefinedPageLayouts)
+    Public Sub SetPredefinedPageLayouts(ByVal predefinedPageLayoutsToUse As PredefinedPageLayouts)
         Me.CardPropertiesControl.PredefinedPageLayouts = predefinedPageLayoutsToUse
 
     End Sub
