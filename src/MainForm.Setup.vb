@@ -29,7 +29,7 @@ Partial Public Class MainForm
 
 #End Region 'Menu and Toolbar Handlers
 
-#Region " Windows Form Designer generated code "
+#Region " Form Load and Setup "
     Private Sub MainForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Set up to use a balloon tooltip for the print button.
         Dim infoAppear As New Infragistics.Win.UltraWinToolTip.UltraToolTipInfo
@@ -143,7 +143,7 @@ Partial Public Class MainForm
         Next
     End Sub
 
-#End Region 'Designer generated code
+#End Region 'Form Load and Setup
 
     'The name of the file currently being edited
 
